@@ -1,5 +1,6 @@
 using System;
 using System.Text;
+using System.Collections.Specialized;
 using IxlaZo.Common.Collections;
 
 namespace IxlaZo.Validation

@@ -1,7 +1,8 @@
 namespace IxlaZo.Validation
 {
 	/// <summary>
-	/// Data type that values are parsed as before they are compared.
+	/// Data type that values are parsed as before they are compared. Date compares the day only;
+	/// DateTime compares the time of day too.
 	/// </summary>
 	public enum ValidationDataType
 	{
@@ -9,6 +10,7 @@ namespace IxlaZo.Validation
 		Date,
 		Double,
 		Integer,
-		String
+		String,
+		DateTime
 	}
 }
