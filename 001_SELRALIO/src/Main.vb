@@ -8,6 +8,8 @@ Public Class Main
     Friend WithEvents MenuStrip1 As MenuStrip
     Friend WithEvents mnuFile As ToolStripMenuItem
     Friend WithEvents mnuExit As ToolStripMenuItem
+    Friend WithEvents mnuUser As ToolStripMenuItem
+    Friend WithEvents mnuChangePassword As ToolStripMenuItem
 
     Public Sub New()
         InitializeComponent()
@@ -19,6 +21,10 @@ Public Class Main
         Me.mnuExit = New ToolStripMenuItem("E&xit")
         Me.mnuFile.DropDownItems.Add(Me.mnuExit)
         Me.MenuStrip1.Items.Add(Me.mnuFile)
+        Me.mnuUser = New ToolStripMenuItem("&User")
+        Me.mnuChangePassword = New ToolStripMenuItem("Change &Password")
+        Me.mnuUser.DropDownItems.Add(Me.mnuChangePassword)
+        Me.MenuStrip1.Items.Add(Me.mnuUser)
         Me.Controls.Add(Me.MenuStrip1)
         Me.MainMenuStrip = Me.MenuStrip1
         Me.IsMdiContainer = True
@@ -39,5 +45,11 @@ Public Class Main
 
     Private Sub mnuExit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuExit.Click
         Me.Close()
+    End Sub
+
+    Private Sub mnuChangePassword_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuChangePassword.Click
+        Dim frm As New UserChangePassword
+        frm.MdiParent = Me
+        frm.Show()
     End Sub
 End Class
