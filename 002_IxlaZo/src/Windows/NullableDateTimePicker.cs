@@ -51,9 +51,9 @@ namespace IxlaZo.Windows
 
 			btnDropDown.Dock = DockStyle.Right;
 			btnDropDown.Width = BUTTON_WIDTH;
-			btnDropDown.Text = "v";
 			btnDropDown.TabStop = false;
 			btnDropDown.Click += new EventHandler(btnDropDown_Click);
+			btnDropDown.Paint += new PaintEventHandler(btnDropDown_Paint);
 
 			calendar.MaxSelectionCount = 1;
 			calendar.DateSelected += new DateRangeEventHandler(calendar_DateSelected);
@@ -108,6 +108,16 @@ namespace IxlaZo.Windows
 			if (date >= calendar.MinDate && date <= calendar.MaxDate)
 				calendar.SetDate(date);
 			dropDown.Show(this, new Point(0, Height));
+		}
+
+		/// <summary>
+		/// Draws the drop-down arrow, which fits a narrow button better than text.
+		/// </summary>
+		private void btnDropDown_Paint(object sender, PaintEventArgs e)
+		{
+			int x = btnDropDown.Width / 2, y = btnDropDown.Height / 2 - 1;
+			Point[] arrow = { new Point(x - 4, y - 2), new Point(x + 4, y - 2), new Point(x, y + 2) };
+			e.Graphics.FillPolygon(Enabled ? SystemBrushes.ControlText : SystemBrushes.GrayText, arrow);
 		}
 
 		private void calendar_DateSelected(object sender, DateRangeEventArgs e)
