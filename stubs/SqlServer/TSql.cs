@@ -52,10 +52,10 @@ public static class TSql
         bool first = true;
         foreach (var stmt in SplitStatements(top))
         {
-            var sig = stmt.OfType<Tok>().Where(t => t.Kind != K.Space).ToList();
-            if (sig.Count == 0) continue;
-            bool isCall = sig[0].Is("EXEC") || sig[0].Is("EXECUTE")
-                || (first && sig[0].Kind == K.Ident && !sig[0].IsAny(StatementStarts));
+            int start = NextSig(stmt, -1);
+            if (start < 0) continue;
+            bool isCall = stmt[start] is Tok w && (w.Is("EXEC") || w.Is("EXECUTE")
+                || (first && w.Kind == K.Ident && !w.IsAny(StatementStarts)));
             result.Add(isCall ? TranslateCall(stmt, procParams) : TranslateStatement(stmt));
             first = false;
         }
@@ -217,8 +217,8 @@ public static class TSql
         if (word.Is("WITH") || word.Is("REPLACE")) return true;  // table hints, REPLACE() the function
         if (word.Is("SELECT") && prev != null && (prev.Is("UNION") || prev.Is("ALL") || prev.Is("EXCEPT") || prev.Is("INTERSECT")))
             return true;
-        // INSERT ... SELECT, and the SET of an UPDATE; after that body a SELECT or SET starts the next statement
-        if ((word.Is("SELECT") && kind == "INSERT" || word.Is("SET") && kind == "UPDATE") && !bodySeen) { bodySeen = true; return true; }
+        // INSERT ... SELECT, the SET of an UPDATE, WITH cte AS (...) SELECT; after that body a SELECT or SET starts the next statement
+        if ((word.Is("SELECT") && kind == "INSERT" || word.Is("SET") && kind == "UPDATE" || kind == "WITH") && !bodySeen) { bodySeen = true; return true; }
         return false;
     }
 
@@ -363,13 +363,12 @@ public static class TSql
 
     static bool IsString(List<object> operand)
     {
-        var first = operand.OfType<Tok>().FirstOrDefault();
-        if (operand.Count == 1 && first != null) return first.Kind == K.Str;
-        if (first != null && first.Is("CASE"))   // a string after THEN or ELSE
-            return operand.Zip(operand.Skip(1)).Any(p => p.First is Tok a && (a.Is("THEN") || a.Is("ELSE")) && p.Second is Tok b && b.Kind == K.Str)
-                || operand.Zip(operand.Skip(2)).Any(p => p.First is Tok a && (a.Is("THEN") || a.Is("ELSE")) && p.Second is Tok b && b.Kind == K.Str);
+        var sig = operand.Where(x => !(x is Tok t && t.Kind == K.Space)).ToList();
+        if (sig.Count == 1 && sig[0] is Tok only) return only.Kind == K.Str;
+        if (sig[0] is Tok c && c.Is("CASE"))   // a string after THEN or ELSE
+            return sig.Zip(sig.Skip(1)).Any(p => p.First is Tok a && (a.Is("THEN") || a.Is("ELSE")) && p.Second is Tok { Kind: K.Str });
         // a function call with a string literal argument, e.g. ISNULL(LastName, '')
-        return operand.OfType<Group>().Any(g => SplitArgs(g.Items).Any(a => a.OfType<Tok>().Where(x => x.Kind != K.Space).Select(x => x.Kind).SequenceEqual(new[] { K.Str })));
+        return sig[^1] is Group g && SplitArgs(g.Items).Any(a => a.Where(x => !(x is Tok t && t.Kind == K.Space)).ToList() is [Tok { Kind: K.Str }]);
     }
 
     static bool IsNumber(List<object> operand) => operand.Count == 1 && operand[0] is Tok t && t.Kind == K.Num;

@@ -35,7 +35,7 @@ public sealed class TdsSession(TcpClient client, ushort spid, int mariaDbPort)
             {
                 if ((status & 0x08) != 0 && (status & 0x10) == 0 && transaction != 0) // reset connection
                 {
-                    Run("ROLLBACK");
+                    RunSql("ROLLBACK");
                     transaction = 0;
                 }
                 var reply = new Response(this);
@@ -135,7 +135,7 @@ public sealed class TdsSession(TcpClient client, ushort spid, int mariaDbPort)
 
         public void Finish()
         {
-            if (pendingDone == null && Buffer.Length == 0) return;
+            if (pendingDone == null && Buffer.Length == 0) pendingDone = (TokDone, 0, 0, 0); // an empty batch
             FlushDone(false);
             SendFullPackets();
             Send(Buffer.ToArray(), 0, (int)Buffer.Length, true);
@@ -455,7 +455,7 @@ public sealed class TdsSession(TcpClient client, ushort spid, int mariaDbPort)
 
     // ------------------------------------------------------------------ transactions
 
-    void Run(string sql)
+    void RunSql(string sql)
     {
         using var cmd = new MySqlCommand(sql, db);
         cmd.ExecuteNonQuery();
@@ -472,25 +472,25 @@ public sealed class TdsSession(TcpClient client, ushort spid, int mariaDbPort)
                 case 5: // begin
                     int isolation = reader.ReadByte();
                     string level = isolation switch { 1 => "READ UNCOMMITTED", 2 => "READ COMMITTED", 3 => "REPEATABLE READ", 4 or 5 => "SERIALIZABLE", _ => null };
-                    if (level != null) Run("SET TRANSACTION ISOLATION LEVEL " + level);
-                    Run("START TRANSACTION");
+                    if (level != null) RunSql("SET TRANSACTION ISOLATION LEVEL " + level);
+                    RunSql("START TRANSACTION");
                     transaction = (long)spid << 32 | ++transactionCount;
                     EnvChange(r, 8, BitConverter.GetBytes(transaction), Array.Empty<byte>(), false);
                     break;
                 case 7: // commit
-                    Run("COMMIT");
+                    RunSql("COMMIT");
                     EnvChange(r, 9, Array.Empty<byte>(), BitConverter.GetBytes(transaction), false);
                     transaction = 0;
                     break;
                 case 8: // rollback, or rollback to a savepoint
                     string savepoint = Encoding.Unicode.GetString(reader.ReadBytes(reader.ReadByte()));
-                    if (savepoint != "") { Run($"ROLLBACK TO SAVEPOINT `{savepoint.Replace("`", "``")}`"); break; }
-                    Run("ROLLBACK");
+                    if (savepoint != "") { RunSql($"ROLLBACK TO SAVEPOINT `{savepoint.Replace("`", "``")}`"); break; }
+                    RunSql("ROLLBACK");
                     EnvChange(r, 10, Array.Empty<byte>(), BitConverter.GetBytes(transaction), false);
                     transaction = 0;
                     break;
                 case 9: // save
-                    Run($"SAVEPOINT `{Encoding.Unicode.GetString(reader.ReadBytes(reader.ReadByte())).Replace("`", "``")}`");
+                    RunSql($"SAVEPOINT `{Encoding.Unicode.GetString(reader.ReadBytes(reader.ReadByte())).Replace("`", "``")}`");
                     break;
                 default:
                     throw new TSqlException(3910, $"Transaction manager request {request} is not supported by the stand-in.");

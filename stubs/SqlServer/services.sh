@@ -19,6 +19,11 @@ export MYSQL_PWD=selralio
 
 listening() { (exec 3<>"/dev/tcp/127.0.0.1/$1") 2>/dev/null; }
 
+running() { # pid file name, process name: whether the process this script started still runs
+    local file="$RUN/$1.pid"
+    [ -f "$file" ] && kill -0 "$(cat "$file")" 2>/dev/null && tr '\0' ' ' <"/proc/$(cat "$file")/cmdline" | grep -q "$2"
+}
+
 wait_for() { # what, command...
     local what=$1; shift
     for _ in $(seq 1 300); do "$@" && return 0; sleep 0.1; done
@@ -29,7 +34,7 @@ wait_for() { # what, command...
 db_ping() { mariadb-admin --socket="$1" -u"$(id -un)" ping >/dev/null 2>&1; }
 
 start_mariadb() {
-    listening "$DB_PORT" && return 0
+    { running mariadbd mariadbd || listening "$DB_PORT"; } && return 0
     local data="$RUN/mariadb" user=() sock_user=()
     mkdir -p "$data"
     if [ "$(id -u)" = 0 ]; then user=(--user=root); else sock_user=(--auth-root-socket-user="$(id -un)"); fi
@@ -49,7 +54,7 @@ start_mariadb() {
 }
 
 start_standin() {
-    listening "$TDS_PORT" && return 0
+    { running standin SqlServerStandIn || listening "$TDS_PORT"; } && return 0
     local out="$RUN/standin" dll="$RUN/standin/SqlServerStandIn.dll"
     if [ ! -f "$dll" ] || [ -n "$(find "$HERE" -maxdepth 1 \( -name '*.cs' -o -name '*.csproj' \) -newer "$dll")" ]; then
         dotnet build "$HERE/SqlServer.csproj" -c Release -o "$out" -nologo -v q >"$RUN/build.log" 2>&1 \
@@ -58,6 +63,8 @@ start_standin() {
     nohup dotnet "$dll" "$TDS_PORT" "$DB_PORT" >"$RUN/standin.log" 2>&1 &
     echo $! >"$RUN/standin.pid"
     wait_for "the SQL Server stand-in" listening "$TDS_PORT"
+    kill -0 "$(cat "$RUN/standin.pid")" 2>/dev/null \
+        || { rm -f "$RUN/standin.pid"; echo "services.sh: the SQL Server stand-in stopped (see $RUN/standin.log)" >&2; return 1; }
 }
 
 load_database() { # name
@@ -71,11 +78,10 @@ load_database() { # name
     done
 }
 
-stop_pid() { # name, process name
+stop_pid() { # pid file name, process name
     local file="$RUN/$1.pid" pid
-    [ -f "$file" ] || return 0
-    pid=$(cat "$file")
-    if kill -0 "$pid" 2>/dev/null && tr '\0' ' ' <"/proc/$pid/cmdline" | grep -q "$2"; then
+    if running "$1" "$2"; then
+        pid=$(cat "$file")
         kill "$pid"
         for _ in $(seq 1 300); do kill -0 "$pid" 2>/dev/null || break; sleep 0.1; done
     fi
