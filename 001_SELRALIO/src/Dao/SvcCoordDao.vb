@@ -119,6 +119,8 @@ Public Class SvcCoordDao
                 sql &= " And Inactive = 0 "
             End If
 
+			' The criteria go in parentheses, so that Match Any does not let every coordinator through.
+			sql &= " AND (" & IIf(searchParams.MatchAll, "1=1", "1=0")
 			first = False
 
 			If (searchParams.SvcCoordID.HasValue) Then
@@ -241,6 +243,7 @@ Public Class SvcCoordDao
 				first = False
 			End If
 
+                        sql &= ")"
                         sql &= " ORDER BY LastName, FirstName"
 
 			Dim cmd As New SqlCommand(sql, dbManager.GetSqlConnection, dbManager.CurrentSqlTransaction)
