@@ -10,6 +10,14 @@ Public Class Child_MdiForm
     ''' without arguments therefore opens Child_Contact, not the activity note list.
     ''' </summary>
     Private mOpeningForm As Integer = 11
+
+    ''' <summary>
+    ''' Passed where the constructor takes the opening section: NotRestricted opens the contact info.
+    ''' </summary>
+    Public Enum enumRecConfidentialityTypes
+        NotRestricted = 0
+    End Enum
+
     Public Sub New(Optional ByVal iChildID As Long = 0, Optional ByVal iOpeningForm As Integer = 0, Optional ByVal iIfspID As Long = 0, Optional ByVal iServiceID As Long = 0)
 
         ' This call is required by the Windows Form Designer.
