@@ -88,6 +88,7 @@ Public Class BillingPmtIssueReasonList
             btnDelete.Enabled = False
             dgBillingPmtIssueReasons.ShowDeleteMenu = False
         End If
+        dgBillingPmtIssueReasons.AllowDeleteKey = btnDelete.Enabled
 
     End Sub
 

@@ -116,6 +116,7 @@ Public Class BillingProcCodeList
         ' proc codes to be removed, although they can be added
         btnDelete.Enabled = False
         dgBillingProcCodes.ShowDeleteMenu = False
+        dgBillingProcCodes.AllowDeleteKey = False
 
     End Sub
 

@@ -106,11 +106,12 @@ Public Class BillingProcUnitList
             btnDelete.Enabled = True
             dgBillingProcUnits.ShowDeleteMenu = True
         Else
-            ' The grid's delete menu is hidden as well as the button being disabled, so neither
-            ' path to DeleteRowItem is open to non-administrators.
+            ' The grid's delete menu and Delete key are off as well as the button being disabled,
+            ' so no path to DeleteRowItem is open to non-administrators.
             btnDelete.Enabled = False
             dgBillingProcUnits.ShowDeleteMenu = False
         End If
+        dgBillingProcUnits.AllowDeleteKey = btnDelete.Enabled
 
     End Sub
 

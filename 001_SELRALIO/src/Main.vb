@@ -8,6 +8,14 @@ Public Class Main
     Friend WithEvents MenuStrip1 As MenuStrip
     Friend WithEvents mnuFile As ToolStripMenuItem
     Friend WithEvents mnuExit As ToolStripMenuItem
+    Friend WithEvents mnuBilling As ToolStripMenuItem
+    Friend WithEvents mnuBillingProcCodes As ToolStripMenuItem
+    Friend WithEvents mnuBillingProcUnits As ToolStripMenuItem
+    Friend WithEvents mnuBillingPmtIssueReasons As ToolStripMenuItem
+    Friend WithEvents mnuBillingDiagCodes As ToolStripMenuItem
+    Friend WithEvents mnuBillingDiagCode10s As ToolStripMenuItem
+    Friend WithEvents mnuBillingInputMethods As ToolStripMenuItem
+    Friend WithEvents mnuOpraProviderDisciplines As ToolStripMenuItem
 
     Public Sub New()
         InitializeComponent()
@@ -19,6 +27,16 @@ Public Class Main
         Me.mnuExit = New ToolStripMenuItem("E&xit")
         Me.mnuFile.DropDownItems.Add(Me.mnuExit)
         Me.MenuStrip1.Items.Add(Me.mnuFile)
+        Me.mnuBilling = New ToolStripMenuItem("&Billing Tables")
+        Me.mnuBillingProcCodes = New ToolStripMenuItem("Billing &CPT Codes...")
+        Me.mnuBillingProcUnits = New ToolStripMenuItem("Billing Proc &Units")
+        Me.mnuBillingPmtIssueReasons = New ToolStripMenuItem("Billing &Pmt Issue Reasons")
+        Me.mnuBillingDiagCodes = New ToolStripMenuItem("Diag Codes ICD-&9")
+        Me.mnuBillingDiagCode10s = New ToolStripMenuItem("Diag Codes ICD-1&0")
+        Me.mnuBillingInputMethods = New ToolStripMenuItem("Billing &Input Methods")
+        Me.mnuOpraProviderDisciplines = New ToolStripMenuItem("&OPRA Provider Disciplines")
+        Me.mnuBilling.DropDownItems.AddRange(New ToolStripItem() {Me.mnuBillingProcCodes, Me.mnuBillingProcUnits, Me.mnuBillingPmtIssueReasons, Me.mnuBillingDiagCodes, Me.mnuBillingDiagCode10s, Me.mnuBillingInputMethods, Me.mnuOpraProviderDisciplines})
+        Me.MenuStrip1.Items.Add(Me.mnuBilling)
         Me.Controls.Add(Me.MenuStrip1)
         Me.MainMenuStrip = Me.MenuStrip1
         Me.IsMdiContainer = True
@@ -35,6 +53,46 @@ Public Class Main
             Return
         End If
         Me.Text = Me.Text & " - " & gClinicianFirstName & " " & gClinicianLastName
+    End Sub
+
+    ''' <summary>Shows a list inside this window; a list that cannot load tells why and stays closed.</summary>
+    Private Sub ShowList(ByVal makeList As Func(Of Form))
+        Try
+            Dim f As Form = makeList()
+            f.MdiParent = Me
+            f.Show()
+        Catch ex As Exception
+            IxlaZo.Exceptions.ExceptionDialogBox.ShowExceptionDialog(ex, "Error Opening List")
+        End Try
+    End Sub
+
+    ''' <summary>The search dialog opens the matching codes as a list inside its owner, this window.</summary>
+    Private Sub mnuBillingProcCodes_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuBillingProcCodes.Click
+        BillingProcCodeSearch.ShowNewBillingProcCodeSearchCriteriaDialog(Me)
+    End Sub
+
+    Private Sub mnuBillingProcUnits_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuBillingProcUnits.Click
+        ShowList(Function() New BillingProcUnitList())
+    End Sub
+
+    Private Sub mnuBillingPmtIssueReasons_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuBillingPmtIssueReasons.Click
+        ShowList(Function() New BillingPmtIssueReasonList())
+    End Sub
+
+    Private Sub mnuBillingDiagCodes_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuBillingDiagCodes.Click
+        ShowList(Function() New BillingDiagCodeList())
+    End Sub
+
+    Private Sub mnuBillingDiagCode10s_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuBillingDiagCode10s.Click
+        ShowList(Function() New BillingDiagCode10List())
+    End Sub
+
+    Private Sub mnuBillingInputMethods_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuBillingInputMethods.Click
+        ShowList(Function() New BillingInputMethodList())
+    End Sub
+
+    Private Sub mnuOpraProviderDisciplines_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuOpraProviderDisciplines.Click
+        ShowList(Function() New OpraProviderDisciplineList())
     End Sub
 
     Private Sub mnuExit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuExit.Click
