@@ -16,6 +16,8 @@ Public Class Main
     Friend WithEvents mnuBillingDiagCode10s As ToolStripMenuItem
     Friend WithEvents mnuBillingInputMethods As ToolStripMenuItem
     Friend WithEvents mnuOpraProviderDisciplines As ToolStripMenuItem
+    Friend WithEvents mnuUser As ToolStripMenuItem
+    Friend WithEvents mnuChangePassword As ToolStripMenuItem
 
     Public Sub New()
         InitializeComponent()
@@ -37,6 +39,10 @@ Public Class Main
         Me.mnuOpraProviderDisciplines = New ToolStripMenuItem("&OPRA Provider Disciplines")
         Me.mnuBilling.DropDownItems.AddRange(New ToolStripItem() {Me.mnuBillingProcCodes, Me.mnuBillingProcUnits, Me.mnuBillingPmtIssueReasons, Me.mnuBillingDiagCodes, Me.mnuBillingDiagCode10s, Me.mnuBillingInputMethods, Me.mnuOpraProviderDisciplines})
         Me.MenuStrip1.Items.Add(Me.mnuBilling)
+        Me.mnuUser = New ToolStripMenuItem("&User")
+        Me.mnuChangePassword = New ToolStripMenuItem("Change &Password")
+        Me.mnuUser.DropDownItems.Add(Me.mnuChangePassword)
+        Me.MenuStrip1.Items.Add(Me.mnuUser)
         Me.Controls.Add(Me.MenuStrip1)
         Me.MainMenuStrip = Me.MenuStrip1
         Me.IsMdiContainer = True
@@ -97,5 +103,11 @@ Public Class Main
 
     Private Sub mnuExit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuExit.Click
         Me.Close()
+    End Sub
+
+    Private Sub mnuChangePassword_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuChangePassword.Click
+        Dim frm As New UserChangePassword
+        frm.MdiParent = Me
+        frm.Show()
     End Sub
 End Class
