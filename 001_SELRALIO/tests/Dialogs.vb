@@ -1,3 +1,6 @@
+' The forms' message boxes and the program's globals are shared, so test classes run one after another.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Runs a piece of a form's code that may show message boxes, and answers each box that opens (with its
 ''' first button) so the test goes on; returns the text of every box shown.
