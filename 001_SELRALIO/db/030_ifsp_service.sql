@@ -210,12 +210,4 @@ BEGIN
     END IF;
     SELECT v_ID AS IFSPID;
 END //
-
--- Units of a service: allowed = the mandate's total units, used = the history units.
-CREATE PROCEDURE sp_EI_Display_Service_UnitSummary(p_ServiceID BIGINT)
-BEGIN
-    SELECT IFNULL(Units, 0) AS UnitsAllowed, IFNULL(UnitsUsed, 0) AS HistoryUnits,
-           IFNULL(UnitsUsed, 0) AS ActualUsed, IFNULL(Units, 0) - IFNULL(UnitsUsed, 0) AS UnitsAvailable
-    FROM Service WHERE ServiceID = p_ServiceID;
-END //
 DELIMITER ;
