@@ -72,6 +72,26 @@ namespace IxlaZo.Tests
 		}
 
 		[Fact]
+		public void GridAddsToAndDeletesFromAPlainList()
+		{
+			Item first = new Item { Name = "a" };
+			ArrayList items = new ArrayList { first };
+			ValidatedDataGrid grid = new ValidatedDataGrid { PromptOnDelete = false };
+			using (Form form = new Form())
+			{
+				grid.TableStyles.Add(new DataGridTableStyle { MappingName = "ArrayList" });
+				form.Controls.Add(grid);
+				grid.DataSource = items;
+				form.Show();
+				Item added = new Item { Name = "b" };
+				grid.AddRowItem(added);
+				Assert.Contains(added, items.ToArray());
+				grid.DeleteRowItem();
+				Assert.DoesNotContain(first, items.ToArray());
+			}
+		}
+
+		[Fact]
 		public void ShowExceptionDialogOpensWithTheTitleAndMessage()
 		{
 			string title = null, message = null;

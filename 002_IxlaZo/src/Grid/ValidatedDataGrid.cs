@@ -420,9 +420,8 @@ namespace IxlaZo.Grid
 			}
 			else if(DataSource is IList)
 			{
-				// The IList branch adds only when IsFixedSize is true, and a non-array list with
-				// IsFixedSize false gets no item.
-				if(!((IList)DataSource).IsFixedSize)
+				// An array cannot grow, so it is copied; any other list takes the item itself.
+				if(((IList)DataSource).IsFixedSize)
 				{
 					if(DataSource is Array)
 					{
@@ -483,7 +482,7 @@ namespace IxlaZo.Grid
 				}
 				else if(DataSource is IList)
 				{
-					if(!((IList)DataSource).IsFixedSize)
+					if(((IList)DataSource).IsFixedSize)
 					{
 						if(DataSource is Array)
 						{
