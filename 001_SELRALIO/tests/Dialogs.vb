@@ -10,7 +10,7 @@ Public Module Dialogs
                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
                                        If f.Modal AndAlso f.GetType().Name = "MessageBoxForm" Then
                                            shown.Add(MessageText(f))
-                                           f.Close()
+                                           FirstButton(f).PerformClick()
                                        End If
                                    Next
                                End Sub
@@ -22,6 +22,10 @@ Public Module Dialogs
             timer.Dispose()
         End Try
         Return shown
+    End Function
+
+    Private Function FirstButton(ByVal f As Form) As Button
+        Return CType(f.GetType().GetField("buttons", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), Button())(0)
     End Function
 
     Private Function MessageText(ByVal f As Form) As String
