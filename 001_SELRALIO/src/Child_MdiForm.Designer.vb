@@ -41,6 +41,8 @@ Partial Class Child_MdiForm
         Dim UltraExplorerBarItem11 As Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarItem = New Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarItem
         Dim UltraExplorerBarItem9 As Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarItem = New Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarItem
         Dim Appearance9 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
+        Dim UltraExplorerBarItem10 As Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarItem = New Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarItem
+        Dim Appearance4 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
         Dim UltraExplorerBarItem12 As Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarItem = New Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarItem
         Dim UltraExplorerBarItem13 As Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarItem = New Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarItem
         Dim Appearance10 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
@@ -116,6 +118,11 @@ Partial Class Child_MdiForm
         UltraExplorerBarItem9.Text = "Attach PDF Document"
         UltraExplorerBarItem9.ToolTipText = "Attach PDF to Child's Document Folder"
         UltraExplorerBarItem9.Visible = False
+        UltraExplorerBarItem10.Key = "PrintDocument"
+        Appearance4.Image = My.Resources.Resources.pdf_48x48
+        UltraExplorerBarItem10.Settings.AppearancesLarge.Appearance = Appearance4
+        UltraExplorerBarItem10.Text = "Print Documents"
+        UltraExplorerBarItem10.ToolTipText = "Print Child's Case Documents"
         UltraExplorerBarItem12.Settings.Style = Infragistics.Win.UltraWinExplorerBar.ItemStyle.Separator
         UltraExplorerBarItem12.Text = "New Item"
         UltraExplorerBarItem13.Key = "SvcCoordActivityNote"
@@ -128,7 +135,7 @@ Partial Class Child_MdiForm
         UltraExplorerBarItem15.Settings.AppearancesLarge.Appearance = Appearance11
         UltraExplorerBarItem15.Text = "Note To Billing History"
         UltraExplorerBarItem15.ToolTipText = "View Svc Coord Activity Note To Billing History"
-        UltraExplorerBarGroup2.Items.AddRange(New Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarItem() {UltraExplorerBarItem8, UltraExplorerBarItem1, UltraExplorerBarItem2, UltraExplorerBarItem3, UltraExplorerBarItem4, UltraExplorerBarItem5, UltraExplorerBarItem6, UltraExplorerBarItem7, UltraExplorerBarItem11, UltraExplorerBarItem9, UltraExplorerBarItem12, UltraExplorerBarItem13, UltraExplorerBarItem15})
+        UltraExplorerBarGroup2.Items.AddRange(New Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarItem() {UltraExplorerBarItem8, UltraExplorerBarItem1, UltraExplorerBarItem2, UltraExplorerBarItem3, UltraExplorerBarItem4, UltraExplorerBarItem5, UltraExplorerBarItem6, UltraExplorerBarItem7, UltraExplorerBarItem11, UltraExplorerBarItem9, UltraExplorerBarItem10, UltraExplorerBarItem12, UltraExplorerBarItem13, UltraExplorerBarItem15})
         UltraExplorerBarGroup2.Text = "Child Related"
         Me.UltraExplorerBar1.Groups.AddRange(New Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarGroup() {UltraExplorerBarGroup2})
         Me.UltraExplorerBar1.Location = New System.Drawing.Point(0, 26)
