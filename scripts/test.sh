@@ -1,6 +1,6 @@
 #!/bin/bash
-# Builds everything and runs all tests: starts MariaDB, the SQL Server stand-in and Xvfb when they are
-# not running, loads the schema into a fresh test database, and stops what it started.
+# Builds everything and runs all tests: starts MariaDB, the SQL Server stand-in, the document server and
+# printer, and Xvfb when they are not running, loads the schema into a fresh test database, and stops what it started.
 cd "$(dirname "$0")/.."
 export MONO_IOMAP=all
 if [ -z "$DISPLAY" ]; then
@@ -9,11 +9,13 @@ if [ -z "$DISPLAY" ]; then
   export DISPLAY=:97
 fi
 stop() {
+  bash stubs/Documents/services.sh stop
   bash stubs/SqlServer/services.sh stop
   [ -n "$xvfb" ] && kill $xvfb
 }
 trap stop EXIT
 bash stubs/SqlServer/services.sh start selralio_test || exit 1
+bash stubs/Documents/services.sh start || exit 1
 rc=0
 dotnet test 002_IxlaZo/tests/IxlaZo.Tests.csproj -nologo || rc=1
 dotnet test 001_SELRALIO/tests/SELRALIO.Tests.vbproj -nologo || rc=1
