@@ -10,6 +10,7 @@ Public Class Main
     Friend WithEvents mnuExit As ToolStripMenuItem
     Friend WithEvents mnuBilling As ToolStripMenuItem
     Friend WithEvents mnuBillingProcCodes As ToolStripMenuItem
+    Friend WithEvents mnuBillingProcCodeList As ToolStripMenuItem
     Friend WithEvents mnuBillingProcUnits As ToolStripMenuItem
     Friend WithEvents mnuBillingPmtIssueReasons As ToolStripMenuItem
     Friend WithEvents mnuBillingDiagCodes As ToolStripMenuItem
@@ -31,13 +32,14 @@ Public Class Main
         Me.MenuStrip1.Items.Add(Me.mnuFile)
         Me.mnuBilling = New ToolStripMenuItem("&Billing Tables")
         Me.mnuBillingProcCodes = New ToolStripMenuItem("Billing &CPT Codes...")
+        Me.mnuBillingProcCodeList = New ToolStripMenuItem("Billing CPT Code &List")
         Me.mnuBillingProcUnits = New ToolStripMenuItem("Billing Proc &Units")
         Me.mnuBillingPmtIssueReasons = New ToolStripMenuItem("Billing &Pmt Issue Reasons")
         Me.mnuBillingDiagCodes = New ToolStripMenuItem("Diag Codes ICD-&9")
         Me.mnuBillingDiagCode10s = New ToolStripMenuItem("Diag Codes ICD-1&0")
         Me.mnuBillingInputMethods = New ToolStripMenuItem("Billing &Input Methods")
         Me.mnuOpraProviderDisciplines = New ToolStripMenuItem("&OPRA Provider Disciplines")
-        Me.mnuBilling.DropDownItems.AddRange(New ToolStripItem() {Me.mnuBillingProcCodes, Me.mnuBillingProcUnits, Me.mnuBillingPmtIssueReasons, Me.mnuBillingDiagCodes, Me.mnuBillingDiagCode10s, Me.mnuBillingInputMethods, Me.mnuOpraProviderDisciplines})
+        Me.mnuBilling.DropDownItems.AddRange(New ToolStripItem() {Me.mnuBillingProcCodes, Me.mnuBillingProcCodeList, Me.mnuBillingProcUnits, Me.mnuBillingPmtIssueReasons, Me.mnuBillingDiagCodes, Me.mnuBillingDiagCode10s, Me.mnuBillingInputMethods, Me.mnuOpraProviderDisciplines})
         Me.MenuStrip1.Items.Add(Me.mnuBilling)
         Me.mnuUser = New ToolStripMenuItem("&User")
         Me.mnuChangePassword = New ToolStripMenuItem("Change &Password")
@@ -75,6 +77,11 @@ Public Class Main
     ''' <summary>The search dialog opens the matching codes as a list inside its owner, this window.</summary>
     Private Sub mnuBillingProcCodes_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuBillingProcCodes.Click
         BillingProcCodeSearch.ShowNewBillingProcCodeSearchCriteriaDialog(Me)
+    End Sub
+
+    ''' <summary>All codes, without a search first (the only way in while there are none).</summary>
+    Private Sub mnuBillingProcCodeList_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuBillingProcCodeList.Click
+        ShowList(Function() New BillingProcCodeList())
     End Sub
 
     Private Sub mnuBillingProcUnits_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuBillingProcUnits.Click

@@ -420,9 +420,9 @@ namespace IxlaZo.Grid
 			}
 			else if(DataSource is IList)
 			{
-				// The IList branch adds only when IsFixedSize is true, and a non-array list with
-				// IsFixedSize false gets no item.
-				if(!((IList)DataSource).IsFixedSize)
+				// An array cannot grow, so it is copied with the item appended; any other list
+				// gets the item added.
+				if(((IList)DataSource).IsFixedSize)
 				{
 					if(DataSource is Array)
 					{
@@ -483,7 +483,7 @@ namespace IxlaZo.Grid
 				}
 				else if(DataSource is IList)
 				{
-					if(!((IList)DataSource).IsFixedSize)
+					if(((IList)DataSource).IsFixedSize)
 					{
 						if(DataSource is Array)
 						{
@@ -1050,7 +1050,13 @@ namespace IxlaZo.Grid
 			}
 			else
 			{
-				this.ContextMenu.MenuItems.Remove(menuItem);
+				// By position: Mono's Remove goes by the index the item had when added, which
+				// is stale once an earlier item is gone, and throws for an item not in the menu.
+				int index = this.ContextMenu.MenuItems.IndexOf(menuItem);
+				if(index >= 0)
+				{
+					this.ContextMenu.MenuItems.RemoveAt(index);
+				}
 			}
 		}
 		
