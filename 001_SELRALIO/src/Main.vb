@@ -67,8 +67,13 @@ Public Class Main
     Private Sub ShowList(ByVal makeList As Func(Of Form))
         Try
             Dim f As Form = makeList()
+            ' Maximized only once shown: Mono lays a child out for a wider window when it is
+            ' maximized before it joins this one, and the right-hand buttons fall outside.
+            Dim state As FormWindowState = f.WindowState
+            f.WindowState = FormWindowState.Normal
             f.MdiParent = Me
             f.Show()
+            f.WindowState = state
         Catch ex As Exception
             IxlaZo.Exceptions.ExceptionDialogBox.ShowExceptionDialog(ex, "Error Opening List")
         End Try
