@@ -3,10 +3,6 @@ Imports IxlaZo.Sql
 Imports SELRALIO.Dao
 Imports SELRALIO.Models
 
-' Forms share one WinForms state and the Dialogs helper answers every open message box, and the lists
-' read the globals, so test classes must not run side by side.
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 ''' <summary>The billing code tables: lists and dialogs through their handlers, against the database.</summary>
 Public Class BillingCodeTests
     Private ReadOnly tag As String = Guid.NewGuid().ToString("N").Substring(0, 8)

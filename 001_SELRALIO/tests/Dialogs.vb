@@ -1,3 +1,6 @@
+' The forms' message boxes and the program's globals are shared, so test classes run one after another.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Runs a piece of a form's code that may show message boxes, and answers each box that opens (with its
 ''' first button) so the test goes on; returns the text of every box shown.
@@ -10,7 +13,7 @@ Public Module Dialogs
                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
                                        If f.Modal AndAlso f.GetType().Name = "MessageBoxForm" Then
                                            shown.Add(MessageText(f))
-                                           f.Close()
+                                           FirstButton(f).PerformClick()
                                        End If
                                    Next
                                End Sub
@@ -22,6 +25,10 @@ Public Module Dialogs
             timer.Dispose()
         End Try
         Return shown
+    End Function
+
+    Private Function FirstButton(ByVal f As Form) As Button
+        Return CType(f.GetType().GetField("buttons", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), Button())(0)
     End Function
 
     Private Function MessageText(ByVal f As Form) As String

@@ -420,8 +420,7 @@ namespace IxlaZo.Grid
 			}
 			else if(DataSource is IList)
 			{
-				// An array cannot grow, so it is copied with the item appended; any other list
-				// gets the item added.
+				// An array cannot grow, so it is copied; any other list takes the item itself.
 				if(((IList)DataSource).IsFixedSize)
 				{
 					if(DataSource is Array)
