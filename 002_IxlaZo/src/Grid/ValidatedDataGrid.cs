@@ -1049,7 +1049,13 @@ namespace IxlaZo.Grid
 			}
 			else
 			{
-				this.ContextMenu.MenuItems.Remove(menuItem);
+				// By position: Mono's Remove goes by the index the item had when added, which
+				// is stale once an earlier item is gone, and throws for an item not in the menu.
+				int index = this.ContextMenu.MenuItems.IndexOf(menuItem);
+				if(index >= 0)
+				{
+					this.ContextMenu.MenuItems.RemoveAt(index);
+				}
 			}
 		}
 		
