@@ -1,0 +1,89 @@
+Imports System.Data.SqlClient
+
+Public Class Child_BillingTests
+    Private ReadOnly activityID As Long
+    Private ReadOnly form As Child_Billing
+
+    ''' <summary>
+    ''' A child with an IFSP, a service (01/01-06/30/2024, bill rate 68) and a billed session of
+    ''' 03/04/2024, 09:00-09:30, CPT code set, 1 unit, $68.00 billed, $20.00 received.
+    ''' </summary>
+    Public Sub New()
+        LoadSettings()
+        gUserName = "billing"
+        gIsAdministrator = 1
+        Using con As New SqlConnection(gConStr)
+            con.Open()
+            Dim run = Function(sql As String) As Long
+                          Call New SqlCommand(sql, con).ExecuteNonQuery()
+                          Return CLng(New SqlCommand("Select @@IDENTITY", con).ExecuteScalar())
+                      End Function
+            Dim childID = run("INSERT INTO Child (LastName, FirstName) VALUES ('Billing', 'Bea')")
+            Dim ifspID = run("INSERT INTO IFSP (ChildID, DateEffective, DateEnd) VALUES (" & childID & ", '2024-01-01', '2024-12-31')")
+            Dim serviceID = run("INSERT INTO Service (IFSPID, SvcName, SvcTypeID, MethodID, LocationID, SvcBegin, SvcEnd, Units, BillingRate) " & _
+                "VALUES (" & ifspID & ", 'PT home', 9, 1, 1, '2024-01-01', '2024-06-30', 48, 68)")
+            Dim procID = run("INSERT INTO Billing_ProcCode (ProcCode) VALUES ('97110')")
+            activityID = run("INSERT INTO Activity (ChildID, ServiceID, DateSvc, DateSvcStart, DateSvcEnd, ProcID1, UnitsBilled, AmtBilled, AmtPmtReceive) " & _
+                "VALUES (" & childID & ", " & serviceID & ", '2024-03-04', '2024-03-04 09:00', '2024-03-04 09:30', " & procID & ", 1, 68, 20)")
+            form = New Child_Billing(childID, 0, 0)
+        End Using
+        form.Show()
+    End Sub
+
+    Private Function Saved(ByVal column As String) As Object
+        Using con As New SqlConnection(gConStr)
+            con.Open()
+            Return New SqlCommand("SELECT " & column & " FROM Activity WHERE ActivityID = " & activityID, con).ExecuteScalar()
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub TheBillingOfTheServiceDateIsShownAndAnEditIsSaved()
+        Assert.Equal("Billing, Bea", form.lblName.Text)
+        Assert.Equal("PT home", form.tbSvcName.Text)
+        Assert.Equal("1", form.lblCount.Text)
+        Assert.Equal(#3/4/2024#, form.dtpDateSvc.Value.Date)
+        Assert.Equal("09:30 AM", form.ndtpDateSvcEnd.Text)
+        Assert.Equal("97110", form.cbProcID1.SelectedText)
+        Assert.Equal("48.00", form.lblBalance.Text)
+        Assert.False(form.btnSave.Visible)
+
+        form.tbPriorAuthNumber.Text = "PA-7"
+        Assert.True(form.btnSave.Visible)
+        Assert.False(form.lstSvcDate.Enabled)
+        form.btnSave.PerformClick()
+        Assert.Equal("PA-7", Saved("PriorAuthNumber"))
+        Assert.False(form.btnSave.Visible)
+        Assert.True(form.btnClone.Visible)
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub TheBalanceAndTheValidationLabelsFollowTheEntryAndSaveWaitsForThem()
+        form.tbAmtPmtReceive.Text = "50"
+        Assert.Equal("18.00", form.lblBalance.Text)
+        Assert.Equal("18.00", form.lblBalance3.Text)
+        form.tbUnitsBilled.Text = "2"
+        Assert.Equal("136.00", form.tbAmtBilled.Text)
+        Assert.Equal("86.00", form.lblBalance2.Text)
+        Assert.Equal("", form.lblValidateBilling.Text & form.lblValidateOutcome.Text)
+
+        form.ndtpDateSvcEnd.Text = "08:30 AM"
+        Assert.Equal("Time End must be after Time Start", form.lblValidateBilling.Text)
+        form.dtpDateSvc.Value = #7/1/2024#
+        Assert.Equal("Date Svc is outside the service period", form.lblValidateBilling.Text)
+        form.cbProcID1.SelectedValue = Nothing
+        Assert.Equal("CPT Code 1 is required", form.lblValidateOutcome.Text)
+
+        Dim shown = Messages(Sub() form.btnSave.PerformClick())
+        Assert.StartsWith("Please correct the following:", shown.Single())
+        Assert.Equal(1, CInt(Saved("UnitsBilled")))
+
+        form.cbSkipBillingValidation.Checked = True
+        Assert.Equal("", form.lblValidateBilling.Text & form.lblValidateOutcome.Text)
+        form.btnSave.PerformClick()
+        Assert.Equal(2, CInt(Saved("UnitsBilled")))
+        Assert.True(IsDBNull(Saved("ProcID1")))
+        form.Close()
+    End Sub
+End Class
