@@ -174,7 +174,7 @@ Partial Public Class Child_Billing
             Using dr As SqlDataReader = cmd.ExecuteReader
                 If dr.Read Then
                     lblIFSPType.Text = "IFSP Type: " & dr("IFSPTypeDesc").ToString
-                    lblSvcCoordID.Text = "Svc Coord: " & dr("SCLastName").ToString & ", " & dr("SCFirstName").ToString
+                    If Not IsDBNull(dr("SCLastName")) Then lblSvcCoordID.Text = "Svc Coord: " & dr("SCLastName").ToString & ", " & dr("SCFirstName").ToString
                     ndtpDateEffective.Text = DateText(dr("DateEffective"))
                     ndtpDateEnd.Text = DateText(dr("DateEnd"))
                     ndtpDateDischarged.Text = DateText(dr("DateDischarged"))

@@ -63,9 +63,7 @@ Public Class GotoSvcCoordTimeTests
         Dim list As New GotoSvcCoordTimeList(0, gGotoActivityID)
         list.Show()
         Assert.True(list.btnDelete.Enabled)
-        ' The row as the grid hands it on once the user confirms the delete.
-        Dim rowDeleting = GetType(GotoSvcCoordTimeList).GetMethod("dgGotoSvcCoordTimes_RowDeleting", BindingFlags.NonPublic Or BindingFlags.Instance)
-        rowDeleting.Invoke(list, New Object() {saved, 0, False, New ComponentModel.CancelEventArgs()})
+        Assert.Equal("Are you sure you want to delete this item?", Messages(Sub() list.btnDelete.PerformClick()).Single())
         Assert.Empty(Times())
         list.Close()
     End Sub

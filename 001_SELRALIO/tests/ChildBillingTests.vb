@@ -1,6 +1,6 @@
 Imports System.Data.SqlClient
 
-Public Class Child_BillingTests
+Public Class ChildBillingTests
     Private ReadOnly activityID As Long
     Private ReadOnly form As Child_Billing
 
