@@ -8,6 +8,10 @@ Public Class Main
     Friend WithEvents MenuStrip1 As MenuStrip
     Friend WithEvents mnuFile As ToolStripMenuItem
     Friend WithEvents mnuExit As ToolStripMenuItem
+    Friend WithEvents mnuChildren As ToolStripMenuItem
+    Friend WithEvents mnuChildSimpleSearch As ToolStripMenuItem
+    Friend WithEvents mnuChildSelectionSearch As ToolStripMenuItem
+    Friend WithEvents mnuChildAssigned As ToolStripMenuItem
     Friend WithEvents mnuBilling As ToolStripMenuItem
     Friend WithEvents mnuBillingProcCodes As ToolStripMenuItem
     Friend WithEvents mnuBillingProcCodeList As ToolStripMenuItem
@@ -30,6 +34,12 @@ Public Class Main
         Me.mnuExit = New ToolStripMenuItem("E&xit")
         Me.mnuFile.DropDownItems.Add(Me.mnuExit)
         Me.MenuStrip1.Items.Add(Me.mnuFile)
+        Me.mnuChildren = New ToolStripMenuItem("&Children")
+        Me.mnuChildSimpleSearch = New ToolStripMenuItem("&Simple Search")
+        Me.mnuChildSelectionSearch = New ToolStripMenuItem("Selection S&earch...")
+        Me.mnuChildAssigned = New ToolStripMenuItem("&Assigned Children")
+        Me.mnuChildren.DropDownItems.AddRange(New ToolStripItem() {Me.mnuChildSimpleSearch, Me.mnuChildSelectionSearch, Me.mnuChildAssigned})
+        Me.MenuStrip1.Items.Add(Me.mnuChildren)
         Me.mnuBilling = New ToolStripMenuItem("&Billing Tables")
         Me.mnuBillingProcCodes = New ToolStripMenuItem("Billing &CPT Codes...")
         Me.mnuBillingProcCodeList = New ToolStripMenuItem("Billing CPT Code &List")
@@ -80,6 +90,19 @@ Public Class Main
     End Sub
 
     ''' <summary>The search dialog opens the matching codes as a list inside its owner, this window.</summary>
+    Private Sub mnuChildSimpleSearch_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuChildSimpleSearch.Click
+        ShowList(Function() New Child_SimpleSearch())
+    End Sub
+
+    ''' <summary>The search dialog opens the matching children as a list inside its owner, this window.</summary>
+    Private Sub mnuChildSelectionSearch_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuChildSelectionSearch.Click
+        Child_SelectionSearch.ShowNewChild_SelectionSearchCriteriaDialog(Me)
+    End Sub
+
+    Private Sub mnuChildAssigned_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuChildAssigned.Click
+        ShowList(Function() New Child_AssignedList())
+    End Sub
+
     Private Sub mnuBillingProcCodes_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuBillingProcCodes.Click
         BillingProcCodeSearch.ShowNewBillingProcCodeSearchCriteriaDialog(Me)
     End Sub
