@@ -4,10 +4,12 @@
 cd "$(dirname "$0")/.."
 export MONO_IOMAP=all
 dotnet build 001_SELRALIO/src/SELRALIO.vbproj -nologo -v q || exit 1
+up() { (exec 3<>"/dev/tcp/127.0.0.1/$1") 2>/dev/null && echo 1; }
+sql=$(up 14330) docs=$(up 18089)
 bash stubs/SqlServer/services.sh start || exit 1
 mariadb -h127.0.0.1 -P33306 -uselralio -pselralio -e 'use selralio' 2>/dev/null ||
   bash stubs/SqlServer/services.sh start selralio || exit 1
 bash stubs/Documents/services.sh start || exit 1
 mono 001_SELRALIO/src/bin/Debug/net48/SELRALIO.exe "$@"
-bash stubs/Documents/services.sh stop
-bash stubs/SqlServer/services.sh stop
+[ -n "$docs" ] || bash stubs/Documents/services.sh stop
+[ -n "$sql" ] || bash stubs/SqlServer/services.sh stop

@@ -8,9 +8,11 @@ if [ -z "$DISPLAY" ]; then
   xvfb=$!
   export DISPLAY=:97
 fi
+up() { (exec 3<>"/dev/tcp/127.0.0.1/$1") 2>/dev/null && echo 1; }
+sql=$(up 14330) docs=$(up 18089)
 stop() {
-  bash stubs/Documents/services.sh stop
-  bash stubs/SqlServer/services.sh stop
+  [ -n "$docs" ] || bash stubs/Documents/services.sh stop
+  [ -n "$sql" ] || bash stubs/SqlServer/services.sh stop
   [ -n "$xvfb" ] && kill $xvfb
 }
 trap stop EXIT
