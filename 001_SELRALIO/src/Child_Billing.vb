@@ -64,11 +64,13 @@ Partial Public Class Child_Billing
     ''' <summary>
     ''' Runs a query and makes one lookup object of each row.
     ''' </summary>
-    Private Function ListLookups(Of T)(ByVal sSQL As String, ByVal make As Func(Of SqlDataReader, T)) As List(Of T)
+    Private Function ListLookups(Of T)(ByVal sSQL As String, ByVal make As Func(Of SqlDataReader, T), ByVal ParamArray params() As SqlParameter) As List(Of T)
         Dim list As New List(Of T)
         Using conn As New SqlConnection(gConStr)
             conn.Open()
-            Using dr As SqlDataReader = New SqlCommand(sSQL, conn).ExecuteReader
+            Dim cmd As New SqlCommand(sSQL, conn)
+            cmd.Parameters.AddRange(params)
+            Using dr As SqlDataReader = cmd.ExecuteReader
                 While dr.Read
                     list.Add(make(dr))
                 End While
@@ -126,9 +128,9 @@ Partial Public Class Child_Billing
     ''' </summary>
     Private Sub IFSP_LoadListbox()
         Dim wanted As Long = CLng(Val(tbIfspid.Text))
-        Dim sSQL As String = "SELECT IFSPID, ChildID, DateEffective, DateEnd FROM IFSP WHERE ChildID = " & CLng(tbChildID.Text).ToString & " ORDER BY DateEffective DESC, IFSPID DESC"
+        Dim sSQL As String = "SELECT IFSPID, ChildID, DateEffective, DateEnd FROM IFSP WHERE ChildID = @ChildID ORDER BY DateEffective DESC, IFSPID DESC"
         Dim list = ListLookups(sSQL, Function(dr) New IfspLookup(CLng(dr("IFSPID")), CLng(dr("ChildID")), _
-            String.Format("{0:MM/dd/yyyy} - {1:MM/dd/yyyy}", dr("DateEffective"), dr("DateEnd"))))
+            String.Format("{0:MM/dd/yyyy} - {1:MM/dd/yyyy}", dr("DateEffective"), dr("DateEnd"))), New SqlParameter("@ChildID", CLng(tbChildID.Text)))
         mLoading = True
         lstIFSP.DisplayMember = "IFSPYear"
         lstIFSP.ValueMember = "Ifspid"
@@ -197,8 +199,8 @@ Partial Public Class Child_Billing
     ''' </summary>
     Private Sub Service_LoadListbox(ByVal ifspID As Long)
         Dim wanted As Long = CLng(Val(tbServiceID.Text))
-        Dim list = ListLookups("SELECT ServiceID, IFSPID, SvcName FROM Service WHERE IFSPID = " & ifspID.ToString & " ORDER BY SvcBegin, ServiceID", _
-            Function(dr) New ServiceLookup(CLng(dr("ServiceID")), CLng(dr("IFSPID")), dr("SvcName").ToString))
+        Dim list = ListLookups("SELECT ServiceID, IFSPID, SvcName FROM Service WHERE IFSPID = @IFSPID ORDER BY SvcBegin, ServiceID", _
+            Function(dr) New ServiceLookup(CLng(dr("ServiceID")), CLng(dr("IFSPID")), dr("SvcName").ToString), New SqlParameter("@IFSPID", ifspID))
         mLoading = True
         lstService.DisplayMember = "SvcName"
         lstService.ValueMember = "ServiceID"

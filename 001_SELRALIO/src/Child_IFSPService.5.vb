@@ -49,11 +49,13 @@ Partial Public Class Child_IFSPService
         cb.DisplayMember = displayMember
         cb.Data = items
     End Sub
-    Private Function ReadLookup(Of T)(ByVal sSQL As String, ByVal make As Func(Of SqlDataReader, T)) As List(Of T)
+    Private Function ReadLookup(Of T)(ByVal sSQL As String, ByVal make As Func(Of SqlDataReader, T), ByVal ParamArray params() As SqlParameter) As List(Of T)
         Dim lst As New List(Of T)
         Using conn As New SqlConnection(gConStr)
             conn.Open()
-            Dim dr As SqlDataReader = New SqlCommand(sSQL, conn).ExecuteReader
+            Dim cmd As New SqlCommand(sSQL, conn)
+            cmd.Parameters.AddRange(params)
+            Dim dr As SqlDataReader = cmd.ExecuteReader
             While dr.Read
                 lst.Add(make(dr))
             End While
@@ -135,8 +137,8 @@ Partial Public Class Child_IFSPService
         Try
             bLoading = True
             Dim selectID As Object = If(NewIFSPID > 0, NewIFSPID, lstIFSP.SelectedValue)
-            Dim lst As List(Of IfspLookup) = ReadLookup("SELECT IFSPID, ChildID, DateEffective, DateEnd FROM IFSP WHERE ChildID = " & iChildID.ToString & " ORDER BY DateEffective DESC, IFSPID DESC", _
-                Function(r) New IfspLookup(r.GetInt64(0), r.GetInt64(1), DateText(r(2)) & " - " & DateText(r(3))))
+            Dim lst As List(Of IfspLookup) = ReadLookup("SELECT IFSPID, ChildID, DateEffective, DateEnd FROM IFSP WHERE ChildID = @ChildID ORDER BY DateEffective DESC, IFSPID DESC", _
+                Function(r) New IfspLookup(r.GetInt64(0), r.GetInt64(1), DateText(r(2)) & " - " & DateText(r(3))), New SqlParameter("@ChildID", iChildID))
             lstIFSP.DataSource = lst
             If selectID IsNot Nothing AndAlso lst.Exists(Function(i) i.Ifspid = CLng(selectID)) Then
                 lstIFSP.SelectedValue = CLng(selectID)
@@ -323,8 +325,8 @@ Partial Public Class Child_IFSPService
             Dim selectID As Object = If(NewServiceID > 0, NewServiceID, lstService.SelectedValue)
             Dim lst As New List(Of ServiceLookup)
             If tbIfspid.Text <> "" Then
-                lst = ReadLookup("SELECT ServiceID, IFSPID, SvcName, ClinicianName FROM [Service] WHERE IFSPID = " & CLng(tbIfspid.Text).ToString & " ORDER BY SvcBegin, ServiceID", _
-                    Function(r) New ServiceLookup(r.GetInt64(0), r.GetInt64(1), r(2).ToString & " - " & r(3).ToString))
+                lst = ReadLookup("SELECT ServiceID, IFSPID, SvcName, ClinicianName FROM [Service] WHERE IFSPID = @IFSPID ORDER BY SvcBegin, ServiceID", _
+                    Function(r) New ServiceLookup(r.GetInt64(0), r.GetInt64(1), r(2).ToString & " - " & r(3).ToString), New SqlParameter("@IFSPID", CLng(tbIfspid.Text)))
             End If
             lstService.DataSource = lst
             If selectID IsNot Nothing AndAlso lst.Exists(Function(s) s.ServiceID = CLng(selectID)) Then
