@@ -64,56 +64,35 @@ Partial Public Class Child_Billing
     ''' <summary>
     ''' Runs a query and makes one lookup object of each row.
     ''' </summary>
-    Private Function ListLookups(Of T)(ByVal sSQL As String, ByVal make As Func(Of SqlDataReader, T), ByVal ParamArray params() As SqlParameter) As List(Of T)
-        Dim list As New List(Of T)
-        Using conn As New SqlConnection(gConStr)
-            conn.Open()
-            Dim cmd As New SqlCommand(sSQL, conn)
-            cmd.Parameters.AddRange(params)
-            Using dr As SqlDataReader = cmd.ExecuteReader
-                While dr.Read
-                    list.Add(make(dr))
-                End While
-            End Using
-        End Using
-        Return list
-    End Function
-
-    Private Sub SetLookup(ByVal cb As IxlaZo.Windows.ComboBoxWithBlank, ByVal display As String, ByVal value As String, ByVal data As ICollection)
-        cb.DisplayMember = display
-        cb.ValueMember = value
-        cb.Data = data
-    End Sub
-
     ''' <summary>
     ''' The lookups of the combos, and the first state of the labels and buttons.
     ''' </summary>
     Private Sub InitControls()
         mLoading = True
-        Dim procCodes = ListLookups("SELECT ProcID, ProcCode FROM Billing_ProcCode ORDER BY ProcCode", _
+        Dim procCodes = ReadLookup("SELECT ProcID, ProcCode FROM Billing_ProcCode ORDER BY ProcCode", _
             Function(dr) New BillingProcCodeLookup(CInt(dr("ProcID")), dr("ProcCode").ToString))
-        Dim units = ListLookups("SELECT UnitID, Units FROM Billing_ProcUnit ORDER BY Units", _
+        Dim units = ReadLookup("SELECT UnitID, Units FROM Billing_ProcUnit ORDER BY Units", _
             Function(dr) New BillingProcUnit(CInt(dr("UnitID")), CType(DbValue(dr("Units")), Integer?)))
         For Each cb In New IxlaZo.Windows.ComboBoxWithBlank() {cbProcID1, cbProcID2, cbProcID3, cbProcID4}
-            SetLookup(cb, "ProcCode", "ProcID", procCodes)
+            SetLookup(cb, "ProcID", "ProcCode", procCodes)
         Next
         For Each cb In New IxlaZo.Windows.ComboBoxWithBlank() {cbUnit1, cbUnit2, cbUnit3, cbUnit4}
-            SetLookup(cb, "Units", "UnitID", units)
+            SetLookup(cb, "UnitID", "Units", units)
         Next
-        SetLookup(cbTransmit, "BillingStatusDesc", "Id", ListLookups("SELECT Id, BillingStatusDesc FROM Billing_TransmitStatus ORDER BY Id", _
+        SetLookup(cbTransmit, "Id", "BillingStatusDesc", ReadLookup("SELECT Id, BillingStatusDesc FROM Billing_TransmitStatus ORDER BY Id", _
             Function(dr) New BillingTransmitStatusLookup(CInt(dr("Id")), dr("BillingStatusDesc").ToString)))
-        SetLookup(cbPmtIssue, "BillingPmtIssueStatusDesc", "Id", ListLookups("SELECT Id, BillingPmtIssueStatusDesc FROM Billing_PmtIssueStatus ORDER BY Id", _
+        SetLookup(cbPmtIssue, "Id", "BillingPmtIssueStatusDesc", ReadLookup("SELECT Id, BillingPmtIssueStatusDesc FROM Billing_PmtIssueStatus ORDER BY Id", _
             Function(dr) New BillingPmtIssueStatusLookup(CInt(dr("Id")), dr("BillingPmtIssueStatusDesc").ToString)))
-        SetLookup(cbPmtIssueReasonID, "ReasonDesc", "ReasonID", ListLookups("SELECT ReasonID, ReasonDesc FROM Billing_PmtIssueReason ORDER BY ReasonDesc", _
+        SetLookup(cbPmtIssueReasonID, "ReasonID", "ReasonDesc", ReadLookup("SELECT ReasonID, ReasonDesc FROM Billing_PmtIssueReason ORDER BY ReasonDesc", _
             Function(dr) New BillingPmtIssueReasonLookup(CInt(dr("ReasonID")), dr("ReasonDesc").ToString)))
-        SetLookup(cbVisitTypeID, "VisitTypeDesc", "VisitTypeID", ListLookups("SELECT VisitTypeID, VisitTypeDesc FROM Billing_VisitType ORDER BY VisitTypeID", _
+        SetLookup(cbVisitTypeID, "VisitTypeID", "VisitTypeDesc", ReadLookup("SELECT VisitTypeID, VisitTypeDesc FROM Billing_VisitType ORDER BY VisitTypeID", _
             Function(dr) New BillingVisitTypeLookup(CInt(dr("VisitTypeID")), dr("VisitTypeDesc").ToString)))
-        SetLookup(cbInputMethodCode, "BillingInputMethodDesc", "Id", ListLookups("SELECT Id, BillingInputMethodDesc FROM Billing_InputMethod ORDER BY Id", _
+        SetLookup(cbInputMethodCode, "Id", "BillingInputMethodDesc", ReadLookup("SELECT Id, BillingInputMethodDesc FROM Billing_InputMethod ORDER BY Id", _
             Function(dr) New BillingInputMethod(CInt(dr("Id")), dr("BillingInputMethodDesc").ToString)))
 
         Dim dbManager As New IxlaZo.Sql.DatabaseManager
         Try
-            SetLookup(cbEventID, "EventDesc", "EventID", New Dao.ChildNoteEventDao(dbManager).ListChildNoteEvents())
+            SetLookup(cbEventID, "EventID", "EventDesc", New Dao.ChildNoteEventDao(dbManager).ListChildNoteEvents())
         Finally
             dbManager.CloseConnection()
         End Try
@@ -129,7 +108,7 @@ Partial Public Class Child_Billing
     Private Sub IFSP_LoadListbox()
         Dim wanted As Long = CLng(Val(tbIfspid.Text))
         Dim sSQL As String = "SELECT IFSPID, ChildID, DateEffective, DateEnd FROM IFSP WHERE ChildID = @ChildID ORDER BY DateEffective DESC, IFSPID DESC"
-        Dim list = ListLookups(sSQL, Function(dr) New IfspLookup(CLng(dr("IFSPID")), CLng(dr("ChildID")), _
+        Dim list = ReadLookup(sSQL, Function(dr) New IfspLookup(CLng(dr("IFSPID")), CLng(dr("ChildID")), _
             String.Format("{0:MM/dd/yyyy} - {1:MM/dd/yyyy}", dr("DateEffective"), dr("DateEnd"))), New SqlParameter("@ChildID", CLng(tbChildID.Text)))
         mLoading = True
         lstIFSP.DisplayMember = "IFSPYear"
@@ -199,7 +178,7 @@ Partial Public Class Child_Billing
     ''' </summary>
     Private Sub Service_LoadListbox(ByVal ifspID As Long)
         Dim wanted As Long = CLng(Val(tbServiceID.Text))
-        Dim list = ListLookups("SELECT ServiceID, IFSPID, SvcName FROM Service WHERE IFSPID = @IFSPID ORDER BY SvcBegin, ServiceID", _
+        Dim list = ReadLookup("SELECT ServiceID, IFSPID, SvcName FROM Service WHERE IFSPID = @IFSPID ORDER BY SvcBegin, ServiceID", _
             Function(dr) New ServiceLookup(CLng(dr("ServiceID")), CLng(dr("IFSPID")), dr("SvcName").ToString), New SqlParameter("@IFSPID", ifspID))
         mLoading = True
         lstService.DisplayMember = "SvcName"

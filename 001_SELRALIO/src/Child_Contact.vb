@@ -25,50 +25,16 @@ Partial Class Child_Contact
 #Region "Subroutines"
     Private Sub Load_Lookups()
         Try
-            Dim languages As New List(Of Models.ChildDbLookupLanguage)
-            Dim regions As New List(Of Models.ChildDbLookupRegion)
-            Dim sexes As New List(Of Models.ChildDbLookupSex)
-            Dim agencies As New List(Of Models.ChildDbLookupReferralAgency)
-            Dim myReader As SqlDataReader
-            Using myConnection As New SqlConnection(gConStr)
-                myConnection.Open()
-                myReader = New SqlCommand("SELECT LanguageID, LanguageName FROM [Language] ORDER BY LanguageName", myConnection).ExecuteReader()
-                While myReader.Read
-                    languages.Add(New Models.ChildDbLookupLanguage(myReader.GetInt32(0), myReader(1).ToString))
-                End While
-                myReader.Close()
-                myReader = New SqlCommand("SELECT RegionID, RegionName FROM [Region] ORDER BY RegionName", myConnection).ExecuteReader()
-                While myReader.Read
-                    regions.Add(New Models.ChildDbLookupRegion(myReader.GetInt32(0), myReader(1).ToString))
-                End While
-                myReader.Close()
-                myReader = New SqlCommand("SELECT SexID, Sex FROM [Sex] ORDER BY SexID", myConnection).ExecuteReader()
-                While myReader.Read
-                    sexes.Add(New Models.ChildDbLookupSex(myReader.GetInt32(0), myReader(1).ToString))
-                End While
-                myReader.Close()
-                myReader = New SqlCommand("SELECT AgencyID, AgencyName FROM [ReferralAgency] ORDER BY AgencyName", myConnection).ExecuteReader()
-                While myReader.Read
-                    agencies.Add(New Models.ChildDbLookupReferralAgency(myReader.GetInt32(0), myReader(1).ToString))
-                End While
-                myReader.Close()
-            End Using
-
-            cbLanguageID.DisplayMember = "LanguageName"
-            cbLanguageID.ValueMember = "LanguageID"
-            cbLanguageID.Data = languages
-            cbRegionID.DisplayMember = "RegionName"
-            cbRegionID.ValueMember = "RegionID"
-            cbRegionID.Data = regions
-            cbSexID.DisplayMember = "Sex"
-            cbSexID.ValueMember = "SexID"
-            cbSexID.Data = sexes
-            cbAgencyID.DisplayMember = "AgencyName"
-            cbAgencyID.ValueMember = "AgencyID"
-            cbAgencyID.Data = agencies
-            cbEvalAgencyID.DisplayMember = "AgencyName"
-            cbEvalAgencyID.ValueMember = "AgencyID"
-            cbEvalAgencyID.Data = agencies
+            SetLookup(cbLanguageID, "LanguageID", "LanguageName", ReadLookup("SELECT LanguageID, LanguageName FROM [Language] ORDER BY LanguageName", _
+                Function(r) New Models.ChildDbLookupLanguage(r.GetInt32(0), r(1).ToString)))
+            SetLookup(cbRegionID, "RegionID", "RegionName", ReadLookup("SELECT RegionID, RegionName FROM [Region] ORDER BY RegionName", _
+                Function(r) New Models.ChildDbLookupRegion(r.GetInt32(0), r(1).ToString)))
+            SetLookup(cbSexID, "SexID", "Sex", ReadLookup("SELECT SexID, Sex FROM [Sex] ORDER BY SexID", _
+                Function(r) New Models.ChildDbLookupSex(r.GetInt32(0), r(1).ToString)))
+            Dim agencies = ReadLookup("SELECT AgencyID, AgencyName FROM [ReferralAgency] ORDER BY AgencyName", _
+                Function(r) New Models.ChildDbLookupReferralAgency(r.GetInt32(0), r(1).ToString))
+            SetLookup(cbAgencyID, "AgencyID", "AgencyName", agencies)
+            SetLookup(cbEvalAgencyID, "AgencyID", "AgencyName", agencies)
         Catch ex As Exception
             MessageBox.Show(ex.ToString)
         End Try

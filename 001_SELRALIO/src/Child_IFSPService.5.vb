@@ -44,25 +44,6 @@ Partial Public Class Child_IFSPService
             bLoading = False
         End Try
     End Sub
-    Private Sub SetLookup(ByVal cb As ComboBoxWithBlank, ByVal valueMember As String, ByVal displayMember As String, ByVal items As ICollection)
-        cb.ValueMember = valueMember
-        cb.DisplayMember = displayMember
-        cb.Data = items
-    End Sub
-    Private Function ReadLookup(Of T)(ByVal sSQL As String, ByVal make As Func(Of SqlDataReader, T), ByVal ParamArray params() As SqlParameter) As List(Of T)
-        Dim lst As New List(Of T)
-        Using conn As New SqlConnection(gConStr)
-            conn.Open()
-            Dim cmd As New SqlCommand(sSQL, conn)
-            cmd.Parameters.AddRange(params)
-            Dim dr As SqlDataReader = cmd.ExecuteReader
-            While dr.Read
-                lst.Add(make(dr))
-            End While
-            dr.Close()
-        End Using
-        Return lst
-    End Function
     Private Function ReadTable(ByVal sSQL As String, ByVal ParamArray params() As SqlParameter) As DataTable
         Dim dt As New DataTable
         Using conn As New SqlConnection(gConStr)

@@ -22,32 +22,12 @@ Partial Public Class ClinicianPopupDetails
 #Region "Subroutines"
     Private Sub Load_Lookups()
         Try
-            Dim languages As New List(Of Models.ChildDbLookupLanguage)
-            Dim disciplines As New List(Of Models.OpraProviderDiscipline)
-            Dim myReader As SqlDataReader
-            Using myConnection As New SqlConnection(gConStr)
-                myConnection.Open()
-                myReader = New SqlCommand("SELECT LanguageID, LanguageName FROM [Language] ORDER BY LanguageName", myConnection).ExecuteReader()
-                While myReader.Read
-                    languages.Add(New Models.ChildDbLookupLanguage(myReader.GetInt32(0), myReader(1).ToString))
-                End While
-                myReader.Close()
-                myReader = New SqlCommand("SELECT DisciplineID, DisciplineDesc FROM [OpraProviderDiscipline] ORDER BY DisciplineDesc", myConnection).ExecuteReader()
-                While myReader.Read
-                    disciplines.Add(New Models.OpraProviderDiscipline With {.DisciplineID = myReader.GetInt32(0), .DisciplineDesc = myReader(1).ToString})
-                End While
-                myReader.Close()
-            End Using
-
-            cbLanguageID1.DisplayMember = "LanguageName"
-            cbLanguageID1.ValueMember = "LanguageID"
-            cbLanguageID1.Data = languages
-            cbLanguageID2.DisplayMember = "LanguageName"
-            cbLanguageID2.ValueMember = "LanguageID"
-            cbLanguageID2.Data = languages
-            cbDisciplineID.DisplayMember = "DisciplineDesc"
-            cbDisciplineID.ValueMember = "DisciplineID"
-            cbDisciplineID.Data = disciplines
+            Dim languages = ReadLookup("SELECT LanguageID, LanguageName FROM [Language] ORDER BY LanguageName", _
+                Function(r) New Models.ChildDbLookupLanguage(r.GetInt32(0), r(1).ToString))
+            SetLookup(cbLanguageID1, "LanguageID", "LanguageName", languages)
+            SetLookup(cbLanguageID2, "LanguageID", "LanguageName", languages)
+            SetLookup(cbDisciplineID, "DisciplineID", "DisciplineDesc", ReadLookup("SELECT DisciplineID, DisciplineDesc FROM [OpraProviderDiscipline] ORDER BY DisciplineDesc", _
+                Function(r) New Models.OpraProviderDiscipline With {.DisciplineID = r.GetInt32(0), .DisciplineDesc = r(1).ToString}))
         Catch ex As Exception
             MessageBox.Show(ex.ToString)
         End Try

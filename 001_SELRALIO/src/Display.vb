@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
 
 ''' <summary>
-''' Routines that fill a form's grid that the form passes in.
+''' Routines that fill a form's grid or combo that the form passes in.
 ''' </summary>
 Public Module Display
     ''' <summary>
@@ -26,4 +26,26 @@ Public Module Display
             MessageBox.Show(ex.ToString)
         End Try
     End Sub
+
+    ''' <summary>Gives a combo its lookup rows and the members it shows and keeps.</summary>
+    Public Sub SetLookup(ByVal cb As IxlaZo.Windows.ComboBoxWithBlank, ByVal valueMember As String, ByVal displayMember As String, ByVal items As ICollection)
+        cb.ValueMember = valueMember
+        cb.DisplayMember = displayMember
+        cb.Data = items
+    End Sub
+    ''' <summary>Reads a lookup's rows, one item made from each row.</summary>
+    Public Function ReadLookup(Of T)(ByVal sSQL As String, ByVal make As Func(Of SqlDataReader, T), ByVal ParamArray params() As SqlParameter) As List(Of T)
+        Dim lst As New List(Of T)
+        Using conn As New SqlConnection(gConStr)
+            conn.Open()
+            Dim cmd As New SqlCommand(sSQL, conn)
+            cmd.Parameters.AddRange(params)
+            Dim dr As SqlDataReader = cmd.ExecuteReader
+            While dr.Read
+                lst.Add(make(dr))
+            End While
+            dr.Close()
+        End Using
+        Return lst
+    End Function
 End Module
