@@ -1,10 +1,15 @@
 using System;
 using System.Collections;
+using System.Collections.Generic;
 using System.ComponentModel;
+using System.Drawing;
+using System.Linq;
+using System.Reflection;
 using System.Windows.Forms;
 using IxlaZo.Common;
 using IxlaZo.Exceptions;
 using IxlaZo.Grid;
+using IxlaZo.Validation;
 using IxlaZo.Windows;
 using Xunit;
 
@@ -88,6 +93,132 @@ namespace IxlaZo.Tests
 				Assert.Contains(added, items.ToArray());
 				grid.DeleteRowItem();
 				Assert.DoesNotContain(first, items.ToArray());
+			}
+		}
+
+		/// <summary>A list's grid as the program builds it, over a plain list, with the key and mouse a user gives.</summary>
+		class UserGrid : ValidatedDataGrid
+		{
+			public bool Press(Keys key) { return ProcessDialogKey(key); }
+			public void RightPress(int row) { Rectangle cell = GetCellBounds(row, 0); OnMouseDown(new MouseEventArgs(MouseButtons.Right, 1, cell.X + 2, cell.Y + 2, 0)); }
+		}
+
+		static UserGrid ShowGrid(Form form, List<Item> items)
+		{
+			UserGrid grid = new UserGrid { Dock = DockStyle.Fill };
+			grid.TableStyles.Add(new DataGridTableStyle { MappingName = DataGridHelper.GetMappingNameForType(items) });
+			DataGridValidatedTextBoxColumn name = new DataGridValidatedTextBoxColumn { MappingName = "Name", HeaderText = "Name" };
+			name.AddValidator(new RequiredFieldValidator { ErrorMessage = "Name is required" });
+			grid.TableStyles[0].GridColumnStyles.Add(name);
+			grid.TableStyles[0].GridColumnStyles.Add(new DataGridValidatedTextBoxColumn { MappingName = "Code", HeaderText = "Code" });
+			form.Controls.Add(grid);
+			grid.DataSource = items;
+			grid.ShowAddRow(false);
+			form.Show();
+			grid.Focus();
+			return grid;
+		}
+
+		static List<Item> Items(params string[] names)
+		{
+			return names.Select(n => new Item { Name = n }).ToList();
+		}
+
+		/// <summary>Runs the action, answering each message box with the given button and closing any other dialog; returns what they said.</summary>
+		static List<string> Answering(int button, Action action)
+		{
+			List<string> shown = new List<string>();
+			Timer timer = new Timer { Interval = 50 };
+			timer.Tick += delegate
+			{
+				foreach (Form f in Application.OpenForms.Cast<Form>().Where(f => f.Modal).ToList())
+				{
+					FieldInfo buttons = f.GetType().GetField("buttons", BindingFlags.NonPublic | BindingFlags.Instance);
+					shown.Add(buttons == null ? f.Text : (string)f.GetType().GetField("msgbox_text", BindingFlags.NonPublic | BindingFlags.Instance).GetValue(f));
+					if (buttons == null) f.Close(); else ((Button[])buttons.GetValue(f))[button].PerformClick();
+				}
+			};
+			timer.Start();
+			try { action(); for (int i = 0; i < 10; i++) { Application.DoEvents(); System.Threading.Thread.Sleep(20); } }
+			finally { timer.Dispose(); }
+			return shown;
+		}
+
+		[Fact]
+		public void DeleteKeyAnsweredNoLeavesTheRow()
+		{
+			List<Item> items = Items("a", "b", "c");
+			using (Form form = new Form())
+			{
+				UserGrid grid = ShowGrid(form, items);
+				grid.CurrentCell = new DataGridCell(1, 0);
+				grid.Select(1);
+				Assert.Equal(new[] { "Are you sure you want to delete this item?" }, Answering(1, () => grid.Press(Keys.Delete)));
+				Assert.Equal(3, items.Count);
+			}
+		}
+
+		[Fact]
+		public void FirstRowAddedToAnEmptyListCanBeEdited()
+		{
+			List<Item> items = Items();
+			object edited = null;
+			using (Form form = new Form())
+			{
+				UserGrid grid = ShowGrid(form, items);
+				grid.EditItem += (row, rowNum, e) => edited = row;
+				grid.AddRowItem(new Item { Name = "new" });
+				grid.EditRowItem();
+				Assert.Same(items[0], edited);
+			}
+		}
+
+		[Fact]
+		public void AfterTheLastRowIsDeletedTheGridMovesOnRowsThatExist()
+		{
+			List<Item> items = Items("a", "b", "c");
+			using (Form form = new Form())
+			{
+				UserGrid grid = ShowGrid(form, items);
+				grid.PromptOnDelete = false;
+				grid.CurrentCell = new DataGridCell(2, 0);
+				grid.DeleteRowItem();
+				grid.CurrentCell = new DataGridCell(0, 0);
+				Assert.Equal(new[] { "a", "b" }, items.Select(i => i.Name));
+				Assert.Equal(0, grid.BindingContext[items].Position);
+			}
+		}
+
+		[Fact]
+		public void RejectedCellEditIsToldOnceAndTheUserStaysOnThatCell()
+		{
+			List<Item> items = Items("a", "b", "c");
+			using (Form form = new Form())
+			{
+				UserGrid grid = ShowGrid(form, items);
+				DataGridValidatedTextBoxColumn name = (DataGridValidatedTextBoxColumn)grid.TableStyles[0].GridColumnStyles[0];
+				grid.CurrentCell = new DataGridCell(1, 0);
+				name.TextBox.Text = "";
+				Assert.Equal(new[] { "Name is required" }, Answering(0, () => grid.CurrentCell = new DataGridCell(2, 1)));
+				Assert.Equal(new DataGridCell(1, 0), grid.CurrentCell);
+				name.TextBox.Text = "B";
+				Assert.Empty(Answering(0, () => grid.CurrentCell = new DataGridCell(0, 1)));
+				Assert.Equal(new[] { "a", "B", "c" }, items.Select(i => i.Name));
+			}
+		}
+
+		[Fact]
+		public void ContextMenuEditsTheRowThatWasRightClicked()
+		{
+			List<Item> items = Items("a", "b", "c");
+			object edited = null;
+			using (Form form = new Form())
+			{
+				UserGrid grid = ShowGrid(form, items);
+				grid.EditItem += (row, rowNum, e) => edited = row;
+				grid.RightPress(2);
+				Assert.Empty(Answering(0, () => grid.ContextMenu.MenuItems[0].PerformClick()));
+				Assert.Same(items[2], edited);
 			}
 		}
 

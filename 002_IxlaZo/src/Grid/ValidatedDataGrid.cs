@@ -25,6 +25,7 @@ namespace IxlaZo.Grid
 		Color disabledColor = SystemColors.ControlLight;
 		Color disabledSelectedColor = Color.Blue;
 		bool okToValidate = true;
+		bool movingCell = false;
 		ArrayList rowProperties = null;
 		string lastSortedProperty = null;
 		ListSortDirection lastSortDirection = ListSortDirection.Ascending;
@@ -142,8 +143,7 @@ namespace IxlaZo.Grid
 					{
 						MessageBox.Show(validatedflag.LastInvalidErrorMessage,m_validationCaption);
 						this.okToValidate=false;
-						this.CurrentCell = new DataGridCell(rowNum, colNum);
-						this.CurrentRowIndex = rowNum;
+						ReturnToCell(rowNum, colNum);
 						validatedflag.ResetLastInvalidText();
 						return false;
 					}
@@ -244,8 +244,7 @@ namespace IxlaZo.Grid
 				{
 					MessageBox.Show(validatedflag.ErrorMessage,m_validationCaption);
 					this.okToValidate=false;
-					this.CurrentCell = new DataGridCell(rowNum, colNum);
-					this.CurrentRowIndex = rowNum;
+					ReturnToCell(rowNum, colNum);
 					return false;
 				}
 			}
@@ -319,8 +318,7 @@ namespace IxlaZo.Grid
 						// A cancelled commit of a new, unpersisted row removes it from the list;
 						// persisted rows stay and keep focus.
 						RemoveAddRow(rowNum);
-						this.CurrentCell = new DataGridCell(rowNum, colNum);
-						this.CurrentRowIndex = rowNum;
+						ReturnToCell(rowNum, colNum);
 						lastRowValidationPassed = false;
 					}
 					else
@@ -351,10 +349,33 @@ namespace IxlaZo.Grid
 
 			if(okToValidate && ((IList)DataSource).Count > oldCurrentRow)
 			{
+				movingCell = true;
 				ValidateData(oldCurrentRow, oldCurrentCol, (oldCurrentRow != newCurrentRow));
+				movingCell = false;
 			}
 			oldCurrentRow = newCurrentRow;
 			oldCurrentCol = newCurrentCol;
+		}
+
+		/// <summary>
+		/// Puts the grid back on a cell that failed its check. While the grid is still moving to
+		/// another cell it ignores a new current cell, so the move back is posted to run once that
+		/// move ends, without validating again.
+		/// </summary>
+		private void ReturnToCell(int rowNum, int colNum)
+		{
+			if(movingCell)
+			{
+				BeginInvoke(new MethodInvoker(delegate
+				{
+					okToValidate = false;
+					ReturnToCell(rowNum, colNum);
+					okToValidate = true;
+				}));
+				return;
+			}
+			this.CurrentCell = new DataGridCell(rowNum, colNum);
+			this.CurrentRowIndex = rowNum;
 		}
 
 		public string ValidationCaption
@@ -472,8 +493,10 @@ namespace IxlaZo.Grid
 					return true;
 				}
 				
-				// Pending validation errors are cleared before removal so the vanished row does
-				// not trigger a validation message.
+				// The edit of the row going away is dropped, so no later commit writes its text
+				// into another row. Pending validation errors are cleared before removal so the
+				// vanished row does not trigger a validation message.
+				EndEdit(TableStyles[0].GridColumnStyles[CurrentCell.ColumnNumber], CurrentCell.RowNumber, true);
 				MakeAllColumnsValid();
 
 				if(DataSource is IBindingList)
@@ -505,13 +528,18 @@ namespace IxlaZo.Grid
 
 		/// <summary>
 		/// Setting DataSource to null and back forces the grid to rebind, which also runs
-		/// OnDataSourceChanged and resets the tracking state.
+		/// OnDataSourceChanged and resets the tracking state. A plain list tells nobody of its
+		/// changes, so the list's position is then brought onto a row that exists; that move is
+		/// not the user's, so it validates no row.
 		/// </summary>
 		protected void RefreshCurrentDataSource()
 		{
 			object dataSource = DataSource;
 			DataSource = null;
 			DataSource = dataSource;
+			okToValidate = false;
+			RefreshDataSource();
+			okToValidate = true;
 		}
 		
 		public bool EditRowItem()
@@ -552,10 +580,9 @@ namespace IxlaZo.Grid
 				}
 				if(keyData == Keys.Delete && IsSelected(CurrentRowIndex))
 				{
-					if(DeleteRowItem())
-					{
-						return true;
-					}
+					// A refused delete leaves the row: the key does not reach the base grid.
+					DeleteRowItem();
+					return true;
 				}
 				else if(keyData == Keys.Escape)
 				{
@@ -564,7 +591,6 @@ namespace IxlaZo.Grid
 						this.RemoveAddRow(CurrentRowIndex);
 					}
 				}
-				// When the delete is refused by the user, the key still reaches the base grid.
 				return base.ProcessDialogKey(keyData);
 			}
 			catch(Exception ex)
@@ -731,6 +757,8 @@ namespace IxlaZo.Grid
 			{
 				HitTestInfo hit = HitTest(new Point(e.X, e.Y));
 				mouseDownRow = hit.Row;
+				// Mono shows the context menu on the right press, before its mouse up.
+				if(e.Button == MouseButtons.Right) lastRightMouseUpHTI = hit;
 				if(enableRowDrag)
 				{
 					if(hit.Type == HitTestType.RowResize)
@@ -899,7 +927,8 @@ namespace IxlaZo.Grid
 		}
 
 		/// <summary>
-		/// Context menu actions act on the cell at the last mouse up, not at the menu's position.
+		/// Context menu actions act on the cell at the last right press or mouse up, not at the
+		/// menu's position.
 		/// </summary>
 		private void SetCurrentCellAtMouseLocation()
 		{
