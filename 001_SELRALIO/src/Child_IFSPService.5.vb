@@ -289,9 +289,22 @@ Partial Public Class Child_IFSPService
         cbSvcCoordID.SelectedValue = CLng(row("SvcCoordID"))
         UltraExpandableGroupBox2.Expanded = False
     End Sub
+    ''' <summary>
+    ''' The popup shows a Clinician: the coordinator's own is the one with the coordinator's user name.
+    ''' </summary>
     Private Sub btnSvcCoordDetails_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSvcCoordDetails.Click
-        Dim f As New ClinicianPopupDetails(CLng(cbSvcCoordID.SelectedValue))
-        f.ShowDialog()
+        Try
+            Dim clinicianID As Object = RunSql("SELECT c.ClinicianID FROM Clinician c INNER JOIN SvcCoord s ON s.UserName = c.UserName WHERE s.SvcCoordID = @SvcCoordID", _
+                P("@SvcCoordID", CLng(cbSvcCoordID.SelectedValue)))
+            If clinicianID Is Nothing OrElse IsDBNull(clinicianID) Then
+                MessageBox.Show("This service coordinator has no provider profile.")
+                Exit Sub
+            End If
+            Dim f As New ClinicianPopupDetails(CLng(clinicianID))
+            f.ShowDialog()
+        Catch ex As Exception
+            MessageBox.Show(ex.ToString)
+        End Try
     End Sub
 #End Region
 #Region "Service"

@@ -121,4 +121,41 @@ Public Class ChildIFSPServiceTests
         Assert.Equal(D(2025, 1, 31), f.ndtpProgRpt12mDue.Text)
         f.Close()
     End Sub
+
+    <Fact>
+    Public Sub SvcCoordDetailsShowTheCoordinatorsOwnProfileOrSayThereIsNone()
+        Dim user As String = "sc" & childID.ToString
+        Dim clinicianID As Long = 800000000L + New Random().Next(99999999)
+        Dim svcCoordID, noProfileID As Long
+        Using con As New SqlConnection(gConStr)
+            con.Open()
+            Dim cmd As New SqlCommand("INSERT INTO SvcCoord (LastName, FirstName, UserName) VALUES ('Stone', 'Sam', @U); SELECT SCOPE_IDENTITY()", con)
+            cmd.Parameters.AddWithValue("@U", user)
+            svcCoordID = CLng(cmd.ExecuteScalar())
+            noProfileID = CLng(New SqlCommand("INSERT INTO SvcCoord (LastName, FirstName) VALUES ('Reed', 'Ola'); SELECT SCOPE_IDENTITY()", con).ExecuteScalar())
+            cmd = New SqlCommand("INSERT INTO Clinician (ClinicianID, LastName, FirstName, UserName) VALUES (@ID, 'Stone', 'Sam', @U); " & _
+                "INSERT INTO IFSP (ChildID, SvcCoordID, DateEffective, DateEnd) VALUES (@C, @S, '2014-01-01', '2016-12-31')", con)
+            cmd.Parameters.AddWithValue("@ID", clinicianID)
+            cmd.Parameters.AddWithValue("@U", user)
+            cmd.Parameters.AddWithValue("@C", childID)
+            cmd.Parameters.AddWithValue("@S", svcCoordID)
+            cmd.ExecuteNonQuery()
+        End Using
+        Dim f = Open()
+        Dim shown As String = Nothing
+        Dim read As EventHandler = Nothing
+        read = Sub(s, e)
+                   Dim popup = Application.OpenForms.OfType(Of ClinicianPopupDetails)().FirstOrDefault()
+                   If popup Is Nothing Then Return
+                   RemoveHandler Application.Idle, read
+                   shown = popup.tbClinicianID.Text & " " & popup.lblName.Text
+                   popup.Close()
+               End Sub
+        AddHandler Application.Idle, read
+        Assert.Equal("", Click(f.btnSvcCoordDetails))
+        Assert.Equal(clinicianID & " Stone, Sam", shown)
+        f.cbSvcCoordID.SelectedValue = noProfileID
+        Assert.Equal("This service coordinator has no provider profile.", Click(f.btnSvcCoordDetails))
+        f.Close()
+    End Sub
 End Class
