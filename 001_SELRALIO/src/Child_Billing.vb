@@ -387,6 +387,7 @@ Partial Public Class Child_Billing
         Next
         Call Display_BillingNotes()
         Call Display_SvcCoordTime()
+        Call Display_SCNoteTime()
         Call UpdateBalance()
         ndtpDateMakeupFor.Enabled = IsMakeupVisit()
         mLoading = False
@@ -409,16 +410,76 @@ Partial Public Class Child_Billing
         Try
             gGotoActivityID = mActivityID
             Dim times = New Dao.GotoSvcCoordTimeDao(dbManager).ListGotoSvcCoordTimes()
-            If grdSCBillTime.TableStyles.Count = 0 Then
-                ' The columns of the list's grid: date, start, end, duration and internal note.
-                Dim style As New DataGridTableStyle With {.MappingName = IxlaZo.Grid.DataGridHelper.GetMappingNameForType(times)}
-                For Each c As String() In New String()() {New String() {"DateSvc", "Date Svc", "d"}, New String() {"SvcTimeStart", "Time Start", "hh:mm tt"}, _
-                        New String() {"SvcTimeEnd", "Time End", "hh:mm tt"}, New String() {"SvcDuration", "Duration", ""}, New String() {"InternalNote", "Internal Note", ""}}
-                    style.GridColumnStyles.Add(New DataGridTextBoxColumn With {.MappingName = c(0), .HeaderText = c(1), .Format = c(2), .ReadOnly = True})
-                Next
-                grdSCBillTime.TableStyles.Add(style)
-            End If
+            ' The columns of the list's grid: date, start, end, duration and internal note.
+            SetColumns(grdSCBillTime, IxlaZo.Grid.DataGridHelper.GetMappingNameForType(times), {"DateSvc", "Date Svc", "d"}, {"SvcTimeStart", "Time Start", "hh:mm tt"}, _
+                {"SvcTimeEnd", "Time End", "hh:mm tt"}, {"SvcDuration", "Duration", ""}, {"InternalNote", "Internal Note", ""})
             grdSCBillTime.DataSource = times
+        Finally
+            dbManager.CloseConnection()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Gives a read-only grid, once, the columns (name, header, format) of the rows named mappingName.
+    ''' </summary>
+    Private Shared Sub SetColumns(ByVal grid As DataGrid, ByVal mappingName As String, ByVal ParamArray columns As String()())
+        If grid.TableStyles.Count > 0 Then Exit Sub
+        Dim style As New DataGridTableStyle With {.MappingName = mappingName}
+        For Each c As String() In columns
+            style.GridColumnStyles.Add(New DataGridTextBoxColumn With {.MappingName = c(0), .HeaderText = c(1), .Format = c(2), .ReadOnly = True})
+        Next
+        grid.TableStyles.Add(style)
+    End Sub
+
+    ''' <summary>
+    ''' The SC activity notes of the entry's service and service date, as the activity-note list shows
+    ''' them, for Insert to take their time; none when no entry is shown.
+    ''' </summary>
+    Private Sub Display_SCNoteTime()
+        Dim dt As New DataTable("SCNoteTime")
+        If mActivityID > 0 Then
+            Using conn As New SqlConnection(gConStr)
+                Dim cmd As New SqlCommand("SELECT ID, DateSvc, SvcTimeStart, SvcTimeEnd, SvcDuration FROM ActivityNote4SC " & _
+                    "WHERE Deleted = 0 AND ServiceID = @ServiceID AND DateSvc >= @DateSvc AND DateSvc < @NextDay ORDER BY SvcTimeStart, ID", conn)
+                cmd.Parameters.AddWithValue("@ServiceID", CLng(tbServiceID.Text))
+                cmd.Parameters.AddWithValue("@DateSvc", dtpDateSvc.Value.Date)
+                cmd.Parameters.AddWithValue("@NextDay", dtpDateSvc.Value.Date.AddDays(1))
+                Call New SqlDataAdapter(cmd).Fill(dt)
+            End Using
+        End If
+        dt.DefaultView.AllowNew = False
+        SetColumns(grdSCNoteTime, dt.TableName, {"ID", "Note ID", ""}, {"DateSvc", "Date Svc", "d"}, {"SvcTimeStart", "Time Start", "hh:mm tt"}, _
+            {"SvcTimeEnd", "Time End", "hh:mm tt"}, {"SvcDuration", "Duration", ""})
+        grdSCNoteTime.DataSource = dt
+    End Sub
+
+    ''' <summary>
+    ''' Insert Activity Note Time to Billing: the selected note's time becomes SC time of the shown
+    ''' entry, and the SC time grid is read again as after Insert SC Time.
+    ''' </summary>
+    Private Sub btnGetSvcCoordTime_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGetSvcCoordTime.Click
+        Dim dbManager As New IxlaZo.Sql.DatabaseManager
+        Try
+            If mActivityID = 0 Then
+                MessageBox.Show("Please save the billing record first ...")
+                Exit Sub
+            End If
+            If grdSCNoteTime.BindingContext(grdSCNoteTime.DataSource).Count = 0 Then
+                MessageBox.Show("Please select SC Activity Time ...")
+                Exit Sub
+            End If
+            Dim note As DataRowView = CType(grdSCNoteTime.BindingContext(grdSCNoteTime.DataSource).Current, DataRowView)
+            Dim time As New GotoSvcCoordTime
+            time.ActivityID = mActivityID
+            time.NoteID = CLng(note("ID"))
+            time.DateSvc = CDate(note("DateSvc"))
+            time.SvcTimeStart = DbValue(note("SvcTimeStart"))
+            time.SvcTimeEnd = DbValue(note("SvcTimeEnd"))
+            time.SvcDuration = DbValue(note("SvcDuration"))
+            Call New Dao.GotoSvcCoordTimeDao(dbManager).AddGotoSvcCoordTime(time)
+            Call Display_SvcCoordTime()
+        Catch ex As Exception
+            MessageBox.Show(ex.ToString)
         Finally
             dbManager.CloseConnection()
         End Try

@@ -1,4 +1,5 @@
 Imports System.Data.SqlClient
+Imports SELRALIO.Models
 
 Public Class ChildBillingTests
     Private ReadOnly activityID As Long
@@ -14,21 +15,23 @@ Public Class ChildBillingTests
         gIsAdministrator = 1
         Using con As New SqlConnection(gConStr)
             con.Open()
-            Dim run = Function(sql As String) As Long
-                          Call New SqlCommand(sql, con).ExecuteNonQuery()
-                          Return CLng(New SqlCommand("Select @@IDENTITY", con).ExecuteScalar())
-                      End Function
-            Dim childID = run("INSERT INTO Child (LastName, FirstName) VALUES ('Billing', 'Bea')")
-            Dim ifspID = run("INSERT INTO IFSP (ChildID, DateEffective, DateEnd) VALUES (" & childID & ", '2024-01-01', '2024-12-31')")
-            Dim serviceID = run("INSERT INTO Service (IFSPID, SvcName, SvcTypeID, MethodID, LocationID, SvcBegin, SvcEnd, Units, BillingRate) " & _
+            Dim childID = Run(con, "INSERT INTO Child (LastName, FirstName) VALUES ('Billing', 'Bea')")
+            Dim ifspID = Run(con, "INSERT INTO IFSP (ChildID, DateEffective, DateEnd) VALUES (" & childID & ", '2024-01-01', '2024-12-31')")
+            Dim serviceID = Run(con, "INSERT INTO Service (IFSPID, SvcName, SvcTypeID, MethodID, LocationID, SvcBegin, SvcEnd, Units, BillingRate) " & _
                 "VALUES (" & ifspID & ", 'PT home', 9, 1, 1, '2024-01-01', '2024-06-30', 48, 68)")
-            Dim procID = run("INSERT INTO Billing_ProcCode (ProcCode) VALUES ('97110')")
-            activityID = run("INSERT INTO Activity (ChildID, ServiceID, DateSvc, DateSvcStart, DateSvcEnd, ProcID1, UnitsBilled, AmtBilled, AmtPmtReceive) " & _
+            Dim procID = Run(con, "INSERT INTO Billing_ProcCode (ProcCode) VALUES ('97110')")
+            activityID = Run(con, "INSERT INTO Activity (ChildID, ServiceID, DateSvc, DateSvcStart, DateSvcEnd, ProcID1, UnitsBilled, AmtBilled, AmtPmtReceive) " & _
                 "VALUES (" & childID & ", " & serviceID & ", '2024-03-04', '2024-03-04 09:00', '2024-03-04 09:30', " & procID & ", 1, 68, 20)")
             form = New Child_Billing(childID, 0, 0)
         End Using
         form.Show()
     End Sub
+
+    ''' <summary>Runs an insert and returns the new row's identity.</summary>
+    Private Shared Function Run(ByVal con As SqlConnection, ByVal sql As String) As Long
+        Call New SqlCommand(sql, con).ExecuteNonQuery()
+        Return CLng(New SqlCommand("Select @@IDENTITY", con).ExecuteScalar())
+    End Function
 
     Private Function Saved(ByVal column As String) As Object
         Using con As New SqlConnection(gConStr)
@@ -85,5 +88,36 @@ Public Class ChildBillingTests
         Assert.Equal(2, CInt(Saved("UnitsBilled")))
         Assert.True(IsDBNull(Saved("ProcID1")))
         form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AnScNoteOfTheServiceDateIsListedAndInsertAddsItsTimeToTheEntry()
+        form.Close()
+        Dim childID, noteID As Long
+        Using con As New SqlConnection(gConStr)
+            con.Open()
+            childID = Run(con, "INSERT INTO Child (LastName, FirstName) VALUES ('Coord', 'Cai')")
+            Dim ifspID = Run(con, "INSERT INTO IFSP (ChildID, DateEffective, DateEnd) VALUES (" & childID & ", '2024-01-01', '2024-12-31')")
+            Dim serviceID = Run(con, "INSERT INTO Service (IFSPID, SvcName, SvcTypeID, SvcBegin, SvcEnd) VALUES (" & ifspID & ", 'SC', 11, '2024-01-01', '2024-12-31')")
+            Run(con, "INSERT INTO Activity (ChildID, ServiceID, DateSvc) VALUES (" & childID & ", " & serviceID & ", '2024-03-04')")
+            Dim note = "INSERT INTO ActivityNote4SC (ServiceID, ChildID, ClinicianID, DateSvc, SvcTimeStart, SvcTimeEnd, SvcDuration, SvcNote, Deleted) VALUES (" & serviceID & ", " & childID & ", 1, "
+            Run(con, note & "'2024-03-05', '2024-03-05 10:00', '2024-03-05 10:30', 30, 'Next day', 0)")
+            Run(con, note & "'2024-03-04', '2024-03-04 08:00', '2024-03-04 08:30', 30, 'Deleted', 1)")
+            noteID = Run(con, note & "'2024-03-04', '2024-03-04 10:00', '2024-03-04 10:45', 45, 'Called mom', 0)")
+        End Using
+        Using sc As New Child_Billing(childID, 0, 0)
+            sc.Show()
+            sc.UltraExpandableGroupBox1.Expanded = True
+            Assert.Equal(noteID, CLng(CType(sc.grdSCNoteTime.DataSource, DataTable).Rows.Cast(Of DataRow)().Single()("ID")))
+            Assert.Empty(Messages(Sub() sc.btnGetSvcCoordTime.PerformClick()))
+            Dim time = CType(sc.grdSCBillTime.DataSource, IList(Of GotoSvcCoordTime)).Single()
+            Assert.Equal(noteID, time.NoteID.Value)
+            Assert.Equal(#3/4/2024 10:00:00 AM#, time.SvcTimeStart.Value)
+            Assert.Equal(45, time.SvcDuration.Value)
+
+            sc.btnAddNew.PerformClick()
+            Assert.Equal(0, CType(sc.grdSCNoteTime.DataSource, DataTable).Rows.Count)
+            Assert.Equal("Please save the billing record first ...", Messages(Sub() sc.btnGetSvcCoordTime.PerformClick()).Single())
+        End Using
     End Sub
 End Class
