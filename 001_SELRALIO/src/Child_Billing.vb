@@ -464,11 +464,12 @@ Partial Public Class Child_Billing
                 MessageBox.Show("Please save the billing record first ...")
                 Exit Sub
             End If
-            If grdSCNoteTime.BindingContext(grdSCNoteTime.DataSource).Count = 0 Then
+            Dim notes As BindingManagerBase = grdSCNoteTime.BindingContext(grdSCNoteTime.DataSource)
+            If notes.Count = 0 Then
                 MessageBox.Show("Please select SC Activity Time ...")
                 Exit Sub
             End If
-            Dim note As DataRowView = CType(grdSCNoteTime.BindingContext(grdSCNoteTime.DataSource).Current, DataRowView)
+            Dim note As DataRowView = CType(notes.Current, DataRowView)
             Dim time As New GotoSvcCoordTime
             time.ActivityID = mActivityID
             time.NoteID = CLng(note("ID"))
