@@ -100,10 +100,11 @@ namespace IxlaZo.Tests
 		class UserGrid : ValidatedDataGrid
 		{
 			public bool Press(Keys key) { return ProcessDialogKey(key); }
-			public void RightPress(int row) { Rectangle cell = GetCellBounds(row, 0); OnMouseDown(new MouseEventArgs(MouseButtons.Right, 1, cell.X + 2, cell.Y + 2, 0)); }
+			/// <summary>Column -1 is the row header.</summary>
+			public void MousePress(MouseButtons button, int row, int column) { Rectangle cell = GetCellBounds(row, Math.Max(column, 0)); OnMouseDown(new MouseEventArgs(button, 1, column < 0 ? cell.X - 4 : cell.X + 2, cell.Y + 2, 0)); }
 		}
 
-		static UserGrid ShowGrid(Form form, List<Item> items)
+		static UserGrid ShowGrid(Form form, List<Item> items, bool focus = true)
 		{
 			UserGrid grid = new UserGrid { Dock = DockStyle.Fill };
 			grid.TableStyles.Add(new DataGridTableStyle { MappingName = DataGridHelper.GetMappingNameForType(items) });
@@ -115,7 +116,7 @@ namespace IxlaZo.Tests
 			grid.DataSource = items;
 			grid.ShowAddRow(false);
 			form.Show();
-			grid.Focus();
+			if (focus) grid.Focus();
 			return grid;
 		}
 
@@ -155,6 +156,20 @@ namespace IxlaZo.Tests
 				grid.Select(1);
 				Assert.Equal(new[] { "Are you sure you want to delete this item?" }, Answering(1, () => grid.Press(Keys.Delete)));
 				Assert.Equal(3, items.Count);
+			}
+		}
+
+		[Fact]
+		public void DeletingTheLastRowPickedByItsHeaderShowsNoError()
+		{
+			List<Item> items = Items("a", "b", "c");
+			using (Form form = new Form())
+			{
+				UserGrid grid = ShowGrid(form, items);
+				grid.PromptOnDelete = false;
+				grid.MousePress(MouseButtons.Left, 2, -1);
+				Assert.Empty(Answering(0, () => grid.Press(Keys.Delete)));
+				Assert.Equal(new[] { "a", "b" }, items.Select(i => i.Name));
 			}
 		}
 
@@ -208,15 +223,16 @@ namespace IxlaZo.Tests
 		}
 
 		[Fact]
-		public void ContextMenuEditsTheRowThatWasRightClicked()
+		public void FirstRightClickOnAListOpenedUnfocusedEditsThatRow()
 		{
 			List<Item> items = Items("a", "b", "c");
 			object edited = null;
 			using (Form form = new Form())
 			{
-				UserGrid grid = ShowGrid(form, items);
+				form.Controls.Add(new Button());
+				UserGrid grid = ShowGrid(form, items, false);
 				grid.EditItem += (row, rowNum, e) => edited = row;
-				grid.RightPress(2);
+				Assert.Empty(Answering(0, () => grid.MousePress(MouseButtons.Right, 2, 1)));
 				Assert.Empty(Answering(0, () => grid.ContextMenu.MenuItems[0].PerformClick()));
 				Assert.Same(items[2], edited);
 			}

@@ -498,6 +498,9 @@ namespace IxlaZo.Grid
 				// vanished row does not trigger a validation message.
 				EndEdit(TableStyles[0].GridColumnStyles[CurrentCell.ColumnNumber], CurrentCell.RowNumber, true);
 				MakeAllColumnsValid();
+				// The selection is dropped while its rows still exist; Mono's grid would otherwise
+				// clear a selected last row after it is gone and fail.
+				ResetSelection();
 
 				if(DataSource is IBindingList)
 				{
@@ -757,8 +760,11 @@ namespace IxlaZo.Grid
 			{
 				HitTestInfo hit = HitTest(new Point(e.X, e.Y));
 				mouseDownRow = hit.Row;
-				// Mono shows the context menu on the right press, before its mouse up.
+				// Mono shows the context menu on the right press, before its mouse up. It gives the
+				// grid no focus on that press, so the grid is focused here: the cell it leaves is then
+				// open with its own text, not an empty edit box, when the base grid commits it.
 				if(e.Button == MouseButtons.Right) lastRightMouseUpHTI = hit;
+				if(e.Button == MouseButtons.Right && !ContainsFocus) Focus();
 				if(enableRowDrag)
 				{
 					if(hit.Type == HitTestType.RowResize)
