@@ -420,13 +420,13 @@ Partial Public Class Child_Billing
     End Sub
 
     ''' <summary>
-    ''' Gives a read-only grid, once, the columns (name, header, format) of the rows named mappingName.
+    ''' Gives a read-only grid, once, the columns (name, header, format) of the rows named mappingName; a null shows as an empty cell.
     ''' </summary>
     Private Shared Sub SetColumns(ByVal grid As DataGrid, ByVal mappingName As String, ByVal ParamArray columns As String()())
         If grid.TableStyles.Count > 0 Then Exit Sub
         Dim style As New DataGridTableStyle With {.MappingName = mappingName}
         For Each c As String() In columns
-            style.GridColumnStyles.Add(New DataGridTextBoxColumn With {.MappingName = c(0), .HeaderText = c(1), .Format = c(2), .ReadOnly = True})
+            style.GridColumnStyles.Add(New DataGridTextBoxColumn With {.MappingName = c(0), .HeaderText = c(1), .Format = c(2), .ReadOnly = True, .NullText = ""})
         Next
         grid.TableStyles.Add(style)
     End Sub
