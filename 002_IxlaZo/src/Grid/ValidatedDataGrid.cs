@@ -763,8 +763,11 @@ namespace IxlaZo.Grid
 				// Mono shows the context menu on the right press, before its mouse up. It gives the
 				// grid no focus on that press, so the grid is focused here: the cell it leaves is then
 				// open with its own text, not an empty edit box, when the base grid commits it.
-				if(e.Button == MouseButtons.Right) lastRightMouseUpHTI = hit;
-				if(e.Button == MouseButtons.Right && !ContainsFocus) Focus();
+				if(e.Button == MouseButtons.Right)
+				{
+					lastRightMouseUpHTI = hit;
+					if(!ContainsFocus) Focus();
+				}
 				if(enableRowDrag)
 				{
 					if(hit.Type == HitTestType.RowResize)
