@@ -72,6 +72,7 @@ namespace IxlaZo.Grid
                 button.Visible = true;
                 button.BringToFront();
                 button.Focus();
+                isEditing = true;
             }
         }
 
@@ -99,6 +100,7 @@ namespace IxlaZo.Grid
             {
                 Click(currencyManager.Current, sender, e);
                 button.SummaryText = DataGridHelper.GetFieldStringValue(currencyManager.Current, this.MappingName);
+                TextBox.Text = button.SummaryText;
             }
         }
 
@@ -109,7 +111,7 @@ namespace IxlaZo.Grid
         {
             if (isEditing)
             {
-                SetColumnValueAtRow(currencyManager, rowNum, button.Text);
+                SetColumnValueAtRow(currencyManager, rowNum, button.SummaryText);
                 isEditing = false;
                 this.Invalidate();
             }
