@@ -113,6 +113,7 @@ namespace IxlaZo.Grid
 			// The text box holds the string from GetColumnValueAtRow, so the picker parses the
 			// formatted date back.
 			dtp.Text = TextBox.Text;
+			isEditing = false;
 
 			TextBox.Visible = false;
 			dtp.Visible = true;
