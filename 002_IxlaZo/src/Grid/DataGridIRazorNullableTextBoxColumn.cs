@@ -41,7 +41,7 @@ namespace IxlaZo.Grid
 					base.SetColumnValueAtRow(source,rowNum,newVal);
 				
 				}
-				catch { this.LastEditValid = true; this.SetLastInvalidValues(rowNum, val.ToString()); this.LastInvalidErrorMessage = "Invalid Data for Type"; }
+				catch { this.LastEditValid = false; this.SetLastInvalidValues(rowNum, val.ToString()); this.LastInvalidErrorMessage = "Invalid Data for Type"; }
 			else
 			{
 				this.TextBox.Text =  null;

@@ -167,9 +167,9 @@ namespace IxlaZo.Grid
 			
 				if(m_lastEditValid)
 				{
-					m_lastEditValid = base.Commit( dataSource, rowNum );
-					if(!m_lastEditValid)
+					if(!base.Commit( dataSource, rowNum ))
 					{
+						m_lastEditValid = false;
 						SetLastInvalidValues(rowNum, textPrecommit);
 						m_lastInvalidErrorMessage = "Error Committing Data to Data Source.";
 					}
