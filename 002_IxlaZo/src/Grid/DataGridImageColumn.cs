@@ -83,23 +83,25 @@ namespace IxlaZo.Grid
                     // Requires a byte[]. Any other type, or data that is not an image, ends in the
                     // catch below.
                     byte[] arrbyte = (byte[])obj;
-                    Image img;
-                    img = Image.FromStream(new System.IO.MemoryStream(arrbyte, _imageOffset, arrbyte.Length - _imageOffset));
-
-                    if (_sizeType == ImageSizeType.Stretch)
+                    using (Image img = Image.FromStream(new System.IO.MemoryStream(arrbyte, _imageOffset, arrbyte.Length - _imageOffset)))
                     {
-                        g.DrawImage(img, bounds);
-                    }
-                    else if (_sizeType == ImageSizeType.Original)
-                    {
-                        g.DrawImageUnscaled(img, bounds);
-                    }
-                    else if (_sizeType == ImageSizeType.SpecifiedSize)
-                    {
-                        // The thumbnail ignores the aspect ratio and is drawn at a fixed size from
-                        // the cell's corner, independent of the cell bounds.
-                        Image newImage = img.GetThumbnailImage(_imageWidth, _imageHeight, null, new System.IntPtr());
-                        g.DrawImage(newImage, bounds.X, bounds.Y, _imageWidth, _imageHeight);
+                        if (_sizeType == ImageSizeType.Stretch)
+                        {
+                            g.DrawImage(img, bounds);
+                        }
+                        else if (_sizeType == ImageSizeType.Original)
+                        {
+                            g.DrawImageUnscaled(img, bounds);
+                        }
+                        else if (_sizeType == ImageSizeType.SpecifiedSize)
+                        {
+                            // The thumbnail ignores the aspect ratio and is drawn at a fixed size from
+                            // the cell's corner, independent of the cell bounds.
+                            using (Image newImage = img.GetThumbnailImage(_imageWidth, _imageHeight, null, new System.IntPtr()))
+                            {
+                                g.DrawImage(newImage, bounds.X, bounds.Y, _imageWidth, _imageHeight);
+                            }
+                        }
                     }
                 }
                 catch (Exception ex)
