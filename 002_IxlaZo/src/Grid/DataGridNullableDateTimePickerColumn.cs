@@ -178,7 +178,7 @@ namespace IxlaZo.Grid
                     {
                         // A parse failure does not throw. The typed text and a message are stored
                         // for the row instead.
-                        LastEditValid = true;
+                        LastEditValid = false;
                         SetLastInvalidValues(rowNum, value.ToString());
                         LastInvalidErrorMessage = "Invalid Data for Type";
                     }
