@@ -75,8 +75,8 @@ namespace IxlaZo.Grid
         protected override void Edit(CurrencyManager source, int rowNum, Rectangle bounds, bool readOnly, string instantText, bool cellIsVisible)
 		{
 			// Either condition blocks editing: the column is disabled, or
-			// IsSelectedItemHighlighted is false.
-			if (m_disabled || !m_selectedItemHighlighted)
+			// IsSelectedItemHighlighted is true.
+			if (m_disabled || m_selectedItemHighlighted)
 			{
 				return;
 			}
