@@ -77,6 +77,10 @@ namespace IxlaZo.Grid
 			}
 			set
 			{
+				if (!(value is ObjectPropertyDecorator))
+				{
+					value = new ObjectPropertyDecorator(value);
+				}
 				List[index] = value;
 			}
 		}
@@ -115,11 +119,13 @@ namespace IxlaZo.Grid
 		}
 
 		/// <summary>
-		/// No ListChanged event is raised here, so a bound grid is not told the list was emptied.
+		/// A Reset ListChanged event is raised so a bound grid is told the list was emptied.
 		/// </summary>
 		public void Clear()
 		{
 			List.Clear();
+			if (ListChanged != null)
+				ListChanged(this, new ListChangedEventArgs(ListChangedType.Reset, -1));
 		}
 
 		public int IndexOf(object value)
