@@ -458,6 +458,16 @@ namespace IxlaZo.Serialization
 		/// </summary>
 		private object GetObjectValueFromString(Type outputType, string stringValue, string fieldName)
 		{
+			Type underlyingType = Nullable.GetUnderlyingType(outputType);
+			if(underlyingType != null)
+			{
+				if(stringValue == null)
+				{
+					return null;
+				}
+				outputType = underlyingType;
+			}
+
 			if(outputType == typeof(string))
 			{
 				return stringValue;
