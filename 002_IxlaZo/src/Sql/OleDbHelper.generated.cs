@@ -1513,19 +1513,19 @@ namespace IxlaZo.Sql
         public static void AddTinyIntToCommand(OleDbCommand oleDbCommand,
                                                     string paramName, NullableByte val)
         {
-            // Both branches use TinyInt, so NULL and non-NULL values are bound as the same
+            // Both branches use UnsignedTinyInt, so NULL and non-NULL values are bound as the same
             // provider type.
             if (val == null)
             {
                 // The type is fixed explicitly because DBNull.Value alone gives the provider no
                 // type.
-                OleDbParameter param = new OleDbParameter(paramName, OleDbType.TinyInt);
+                OleDbParameter param = new OleDbParameter(paramName, OleDbType.UnsignedTinyInt);
                 param.Value = DBNull.Value;
                 oleDbCommand.Parameters.Add(param);
             }
             else
             {
-                OleDbParameter param = new OleDbParameter(paramName, OleDbType.TinyInt);
+                OleDbParameter param = new OleDbParameter(paramName, OleDbType.UnsignedTinyInt);
                 param.Value = val.Value;
                 oleDbCommand.Parameters.Add(param);
             }
