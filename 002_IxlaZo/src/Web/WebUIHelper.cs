@@ -416,7 +416,12 @@ namespace IxlaZo.Web
 			// The buffer size comes from the ContentLength the client reported.
 			int fileSize = inputFile.PostedFile.ContentLength;
 			byte[] bytes = new byte[fileSize];
-			inputFile.PostedFile.InputStream.Read(bytes, 0, fileSize);
+			int totalRead = 0;
+			int bytesRead;
+			while (totalRead < fileSize && (bytesRead = inputFile.PostedFile.InputStream.Read(bytes, totalRead, fileSize - totalRead)) > 0)
+			{
+				totalRead += bytesRead;
+			}
 						
 			return bytes;
 		}
