@@ -274,6 +274,7 @@ namespace IxlaZo.Windows
 				else
 				{
 					int i = 0;
+					int match = -1;
 					if(m_addBlank)
 					{
 						i ++;
@@ -286,11 +287,12 @@ namespace IxlaZo.Windows
 						{
 							if (value.Equals(item))
 							{							
-								base.SelectedIndex = i;
+								match = i;
 							}
 						}
 						i++;
 					}
+					base.SelectedIndex = match;
 				}
 			}
 		}
