@@ -79,7 +79,9 @@ namespace IxlaZo.Windows {
 			if (i != null) {
 				// Scales the image to the button size, so a 16x16 image on an 80x24 button gets
 				// stretched.
-				g.DrawImage(new Bitmap(i, this.Width, this.Height), 0, 0);
+				using (Bitmap b = new Bitmap(i, this.Width, this.Height)) {
+					g.DrawImage(b, 0, 0);
+				}
 			}
 
 			// perform the other drawings
