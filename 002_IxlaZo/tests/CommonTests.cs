@@ -41,6 +41,7 @@ namespace IxlaZo.Tests
 		public class Row
 		{
 			public string Name;
+			public int? Age;
 			public NullableInt32 Count { get { return count; } set { count = value; } }
 			private NullableInt32 count;
 		}
@@ -48,7 +49,7 @@ namespace IxlaZo.Tests
 		[Fact]
 		public void CsvSerializerRoundTripsQuotesCommasAndNullText()
 		{
-			Row[] rows = { new Row { Name = "say \"hi\", you", Count = new NullableInt32(7) }, new Row { Count = new NullableInt32(-1) } };
+			Row[] rows = { new Row { Name = "say \"hi\", you", Count = new NullableInt32(7), Age = 3 }, new Row { Count = new NullableInt32(-1) } };
 			CsvSerializer serializer = new CsvSerializer(typeof(Row[]));
 			StringWriter writer = new StringWriter();
 			serializer.Serialize(writer, rows);
@@ -59,6 +60,8 @@ namespace IxlaZo.Tests
 			Assert.Equal(rows[0].Count, read[0].Count);
 			Assert.Null(read[1].Name);
 			Assert.Equal(-1, read[1].Count.Value);
+			Assert.Equal(3, read[0].Age);
+			Assert.Null(read[1].Age);
 		}
 	}
 }

@@ -102,6 +102,7 @@ namespace IxlaZo.Tests
 			public bool Press(Keys key) { return ProcessDialogKey(key); }
 			/// <summary>Column -1 is the row header.</summary>
 			public void MousePress(MouseButtons button, int row, int column) { Rectangle cell = GetCellBounds(row, Math.Max(column, 0)); OnMouseDown(new MouseEventArgs(button, 1, column < 0 ? cell.X - 4 : cell.X + 2, cell.Y + 2, 0)); }
+			public void MouseClick(int row, int column) { MousePress(MouseButtons.Left, row, column); Rectangle cell = GetCellBounds(row, column); OnMouseUp(new MouseEventArgs(MouseButtons.Left, 1, cell.X + 2, cell.Y + 2, 0)); }
 		}
 
 		static UserGrid ShowGrid(Form form, List<Item> items, bool focus = true)
@@ -111,7 +112,7 @@ namespace IxlaZo.Tests
 			DataGridValidatedTextBoxColumn name = new DataGridValidatedTextBoxColumn { MappingName = "Name", HeaderText = "Name" };
 			name.AddValidator(new RequiredFieldValidator { ErrorMessage = "Name is required" });
 			grid.TableStyles[0].GridColumnStyles.Add(name);
-			grid.TableStyles[0].GridColumnStyles.Add(new DataGridValidatedTextBoxColumn { MappingName = "Code", HeaderText = "Code" });
+			grid.TableStyles[0].GridColumnStyles.Add(new DataGridIRazorNullableTextBoxColumn { MappingName = "Code", HeaderText = "Code", IRazorNullableType = "NullableInt32" });
 			form.Controls.Add(grid);
 			grid.DataSource = items;
 			grid.ShowAddRow(false);
@@ -219,6 +220,10 @@ namespace IxlaZo.Tests
 				name.TextBox.Text = "B";
 				Assert.Empty(Answering(0, () => grid.CurrentCell = new DataGridCell(0, 1)));
 				Assert.Equal(new[] { "a", "B", "c" }, items.Select(i => i.Name));
+				DataGridValidatedTextBoxColumn code = (DataGridValidatedTextBoxColumn)grid.TableStyles[0].GridColumnStyles[1];
+				code.TextBox.Text = "x1";
+				Assert.Equal(new[] { "Invalid Data for Type" }, Answering(0, () => grid.CurrentCell = new DataGridCell(2, 0)));
+				Assert.Equal(new DataGridCell(0, 1), grid.CurrentCell);
 			}
 		}
 
@@ -235,6 +240,49 @@ namespace IxlaZo.Tests
 				Assert.Empty(Answering(0, () => grid.MousePress(MouseButtons.Right, 2, 1)));
 				Assert.Empty(Answering(0, () => grid.ContextMenu.MenuItems[0].PerformClick()));
 				Assert.Same(items[2], edited);
+			}
+		}
+
+		[Fact]
+		public void ItemUncheckedInASelectionListStaysUncheckedWhenTheUserMovesOn()
+		{
+			using (Form form = new Form())
+			{
+				UserGrid grid = new UserGrid { Dock = DockStyle.Fill, SelectionMode = true };
+				grid.TableStyles.Add(new DataGridTableStyle { MappingName = "ArrayList" });
+				grid.TableStyles[0].GridColumnStyles.Add(new DataGridValidatedTextBoxColumn { MappingName = "Name" });
+				form.Controls.Add(grid);
+				grid.DataSource = new ArrayList(Items("a", "b"));
+				form.Show();
+				grid.MouseClick(1, 0);
+				grid.MouseClick(1, 0);
+				grid.MouseClick(0, 1);
+				Assert.Empty(grid.SelectedItems);
+			}
+		}
+
+		[Fact]
+		public void ButtonColumnKeepsWhatItsClickWroteWhenTheUserLeavesTheList()
+		{
+			List<Item> items = Items("a", "b");
+			using (Form form = new Form())
+			{
+				UserGrid grid = new UserGrid { Dock = DockStyle.Fill };
+				grid.TableStyles.Add(new DataGridTableStyle { MappingName = DataGridHelper.GetMappingNameForType(items) });
+				DataGridButtonColumn button = new DataGridButtonColumn { MappingName = "Name" };
+				button.Click += (row, sender, e) => ((Item)row).Name = "picked";
+				grid.TableStyles[0].GridColumnStyles.Add(new DataGridValidatedTextBoxColumn { MappingName = "Code" });
+				grid.TableStyles[0].GridColumnStyles.Add(button);
+				Button save = new Button { Dock = DockStyle.Bottom };
+				form.Controls.Add(save);
+				form.Controls.Add(grid);
+				grid.DataSource = items;
+				form.Show();
+				grid.MouseClick(1, 0);
+				grid.MouseClick(0, 1);
+				button.SummaryButton.Controls.OfType<Button>().Single().PerformClick();
+				save.Focus();
+				Assert.Equal(new[] { "picked", "b" }, items.Select(i => i.Name));
 			}
 		}
 
