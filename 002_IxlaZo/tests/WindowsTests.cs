@@ -41,6 +41,7 @@ namespace IxlaZo.Tests
 		{
 			public string Name { get; set; }
 			public NullableInt32 Code { get; set; }
+			public DateTime When { get; set; }
 		}
 
 		[Fact]
@@ -240,6 +241,27 @@ namespace IxlaZo.Tests
 				Assert.Empty(Answering(0, () => grid.MousePress(MouseButtons.Right, 2, 1)));
 				Assert.Empty(Answering(0, () => grid.ContextMenu.MenuItems[0].PerformClick()));
 				Assert.Same(items[2], edited);
+			}
+		}
+
+		[Fact]
+		public void DateCellOpenedAndLeftUnchangedKeepsItsTime()
+		{
+			List<Item> items = Items("a", "b");
+			items[0].When = new DateTime(2020, 1, 2, 10, 30, 0);
+			using (Form form = new Form())
+			{
+				UserGrid grid = new UserGrid { Dock = DockStyle.Fill };
+				grid.TableStyles.Add(new DataGridTableStyle { MappingName = DataGridHelper.GetMappingNameForType(items) });
+				grid.TableStyles[0].GridColumnStyles.Add(new DataGridValidatedTextBoxColumn { MappingName = "Name" });
+				grid.TableStyles[0].GridColumnStyles.Add(new DataGridNullableDateTimePickerColumn { MappingName = "When" });
+				form.Controls.Add(grid);
+				grid.DataSource = items;
+				form.Show();
+				grid.MouseClick(1, 0);
+				grid.MouseClick(0, 1);
+				grid.MouseClick(1, 0);
+				Assert.Equal(new DateTime(2020, 1, 2, 10, 30, 0), items[0].When);
 			}
 		}
 

@@ -128,6 +128,7 @@ namespace IxlaZo.Grid
                 ndtp.Location = new Point(TextBox.Location.X, TextBox.Location.Y-1);
                 ndtp.Size = TextBox.Size;
                 ndtp.Text = TextBox.Text;
+                isEditing = false;
                 TextBox.Visible = false;
                 ndtp.Visible = true;
                 
