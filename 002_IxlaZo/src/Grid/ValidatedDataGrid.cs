@@ -197,7 +197,7 @@ namespace IxlaZo.Grid
 		DataGridColumnStyle[] GetSelectableColumnStyles(DataGridTableStyle tableStyle)
 		{
 			selectedColumn = new DisabledDataGridBoolColumn();
-			selectedColumn.MappingName = "RazorUnboundSelectedProperty";
+			selectedColumn.MappingName = ObjectPropertyDecorator.SELECTED_PROPERTY_NAME;
 			selectedColumn.HeaderText = "";
 			selectedColumn.Disabled = false;
 			selectedColumn.IsSelectedItemHighlighted = this.selectedItemHighlighted;
@@ -1498,7 +1498,7 @@ namespace IxlaZo.Grid
 						if(selectedObjects.Contains(decorator.OriginalObject))
 						{
 							DataGridHelper.SetFieldValue(decorator,
-								"RazorUnboundSelectedProperty", true);
+								ObjectPropertyDecorator.SELECTED_PROPERTY_NAME, true);
 						}
 					}
 				}
