@@ -108,12 +108,16 @@ namespace IxlaZo.Tests
 
 		static UserGrid ShowGrid(Form form, List<Item> items, bool focus = true)
 		{
-			UserGrid grid = new UserGrid { Dock = DockStyle.Fill };
-			grid.TableStyles.Add(new DataGridTableStyle { MappingName = DataGridHelper.GetMappingNameForType(items) });
 			DataGridValidatedTextBoxColumn name = new DataGridValidatedTextBoxColumn { MappingName = "Name", HeaderText = "Name" };
 			name.AddValidator(new RequiredFieldValidator { ErrorMessage = "Name is required" });
-			grid.TableStyles[0].GridColumnStyles.Add(name);
-			grid.TableStyles[0].GridColumnStyles.Add(new DataGridIRazorNullableTextBoxColumn { MappingName = "Code", HeaderText = "Code", IRazorNullableType = "NullableInt32" });
+			return ShowColumns(form, items, focus, name, new DataGridIRazorNullableTextBoxColumn { MappingName = "Code", HeaderText = "Code", IRazorNullableType = "NullableInt32" });
+		}
+
+		static UserGrid ShowColumns(Form form, List<Item> items, bool focus, params DataGridColumnStyle[] columns)
+		{
+			UserGrid grid = new UserGrid { Dock = DockStyle.Fill };
+			grid.TableStyles.Add(new DataGridTableStyle { MappingName = DataGridHelper.GetMappingNameForType(items) });
+			grid.TableStyles[0].GridColumnStyles.AddRange(columns);
 			form.Controls.Add(grid);
 			grid.DataSource = items;
 			grid.ShowAddRow(false);
@@ -251,13 +255,7 @@ namespace IxlaZo.Tests
 			items[0].When = new DateTime(2020, 1, 2, 10, 30, 0);
 			using (Form form = new Form())
 			{
-				UserGrid grid = new UserGrid { Dock = DockStyle.Fill };
-				grid.TableStyles.Add(new DataGridTableStyle { MappingName = DataGridHelper.GetMappingNameForType(items) });
-				grid.TableStyles[0].GridColumnStyles.Add(new DataGridValidatedTextBoxColumn { MappingName = "Name" });
-				grid.TableStyles[0].GridColumnStyles.Add(new DataGridNullableDateTimePickerColumn { MappingName = "When" });
-				form.Controls.Add(grid);
-				grid.DataSource = items;
-				form.Show();
+				UserGrid grid = ShowColumns(form, items, false, new DataGridValidatedTextBoxColumn { MappingName = "Name" }, new DataGridNullableDateTimePickerColumn { MappingName = "When" });
 				grid.MouseClick(1, 0);
 				grid.MouseClick(0, 1);
 				grid.MouseClick(1, 0);
@@ -289,17 +287,11 @@ namespace IxlaZo.Tests
 			List<Item> items = Items("a", "b");
 			using (Form form = new Form())
 			{
-				UserGrid grid = new UserGrid { Dock = DockStyle.Fill };
-				grid.TableStyles.Add(new DataGridTableStyle { MappingName = DataGridHelper.GetMappingNameForType(items) });
 				DataGridButtonColumn button = new DataGridButtonColumn { MappingName = "Name" };
 				button.Click += (row, sender, e) => ((Item)row).Name = "picked";
-				grid.TableStyles[0].GridColumnStyles.Add(new DataGridValidatedTextBoxColumn { MappingName = "Code" });
-				grid.TableStyles[0].GridColumnStyles.Add(button);
 				Button save = new Button { Dock = DockStyle.Bottom };
 				form.Controls.Add(save);
-				form.Controls.Add(grid);
-				grid.DataSource = items;
-				form.Show();
+				UserGrid grid = ShowColumns(form, items, false, new DataGridValidatedTextBoxColumn { MappingName = "Code" }, button);
 				grid.MouseClick(1, 0);
 				grid.MouseClick(0, 1);
 				button.SummaryButton.Controls.OfType<Button>().Single().PerformClick();
