@@ -78,8 +78,8 @@ namespace IxlaZo.Windows
 			// null key. Call FindForm before creating a new form.
 			formWindows.Add(dataKey, form);
 
-			// Forms added while WindowsMenuItem is null get no menu entry and no Closed handler,
-			// so closing them does not remove them from allWindows.
+			// Forms added while WindowsMenuItem is null get no menu entry, but closing them
+			// still removes them from allWindows.
 			AddFormWindowMenuItem(form, dataKey);
 		}
 
@@ -106,6 +106,12 @@ namespace IxlaZo.Windows
 				// On close, the handler removes both the menu entry and the collection entry.
 				form.Closed += new EventHandler(mih.form_Closed);
 				windowsMenuItem.MenuItems.Add(childMenuItem);
+			}
+			else
+			{
+				// No menu entry, but the collection entry is still removed on close.
+				MenuItemHandler mih = new MenuItemHandler(form, this, new MenuItem(form.Text), dataKey);
+				form.Closed += new EventHandler(mih.form_Closed);
 			}
 		}
 		
