@@ -187,12 +187,12 @@ Public Class ChildSvcCoordActivityNoteList
         'If admin has the right to delete everything such as notes, activities, event and financial, we will enable delete button
         Dim ifAllowToDelete As Boolean = ((CType(dgChildSvcCoordActivityNotes.DataSource, ICollection).Count + actionItemDifference) <> 0)
 
-        btnEdit.Enabled = True
-        dgChildSvcCoordActivityNotes.ShowEditMenu = True
+        btnEdit.Enabled = ifAllowToDelete
+        dgChildSvcCoordActivityNotes.ShowEditMenu = ifAllowToDelete
 
         If (gIsAdministrator = 1) Then
-            btnDelete.Enabled = True
-            dgChildSvcCoordActivityNotes.ShowDeleteMenu = True
+            btnDelete.Enabled = ifAllowToDelete
+            dgChildSvcCoordActivityNotes.ShowDeleteMenu = ifAllowToDelete
         Else
             btnDelete.Enabled = False
             dgChildSvcCoordActivityNotes.ShowDeleteMenu = False
@@ -466,6 +466,7 @@ Public Class ChildSvcCoordActivityNoteList
             ' Only the DataSource is replaced. The table style added in LoadTable keeps applying
             ' as long as the list type gives the same mapping name.
             dgChildSvcCoordActivityNotes.DataSource = dao.ListChildSvcCoordActivityNotes
+            SetActionButtons(0)
         Catch ex As Exception
 
             ' Display an error notification
@@ -481,10 +482,11 @@ Public Class ChildSvcCoordActivityNoteList
 #End Region
 
     Private Sub Display_SelectedCase()
+        Dim conChildInfo As SqlConnection = Nothing
         Try
             ' Show the Case Info based on the selected case number
             Dim strChildInfo As String = "EXEC sp_EI_Display_Child_Info @ChildID"
-            Dim conChildInfo As SqlConnection = New SqlConnection(gConStr)
+            conChildInfo = New SqlConnection(gConStr)
             conChildInfo.Open()
             Dim cmdChildInfo As SqlCommand = New SqlCommand(strChildInfo, conChildInfo)
             cmdChildInfo.Parameters.AddWithValue("@ChildID", lblChildID.Text)
@@ -506,6 +508,10 @@ Public Class ChildSvcCoordActivityNoteList
 
         Catch ex As Exception
             MessageBox.Show(ex.ToString())
+        Finally
+            If Not conChildInfo Is Nothing Then
+                conChildInfo.Close()
+            End If
         End Try
     End Sub
 
@@ -631,10 +637,11 @@ Public Class ChildSvcCoordActivityNoteList
     End Sub
 
     Private Sub Display_UnitSummary(ByVal oServiceID As Long)
+        Dim conChildInfo As SqlConnection = Nothing
         Try
             ' Show the Case Info based on the selected case number
             Dim strUnitInfo As String = "EXEC sp_EI_Display_Service_UnitSummary @ServiceID"
-            Dim conChildInfo As SqlConnection = New SqlConnection(gConStr)
+            conChildInfo = New SqlConnection(gConStr)
             conChildInfo.Open()
             Dim cmdUnitInfo As SqlCommand = New SqlCommand(strUnitInfo, conChildInfo)
             cmdUnitInfo.Parameters.AddWithValue("@ServiceID", oServiceID)
@@ -660,6 +667,10 @@ Public Class ChildSvcCoordActivityNoteList
 
         Catch ex As Exception
             MessageBox.Show(ex.ToString())
+        Finally
+            If Not conChildInfo Is Nothing Then
+                conChildInfo.Close()
+            End If
         End Try
     End Sub
 
