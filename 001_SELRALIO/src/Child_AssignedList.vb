@@ -275,6 +275,7 @@ Public Class Child_AssignedList
             Dim lnumrecord_current As New Int32
 
             lnumrecord_current = dgChildren_Assigned.BindingContext(dgChildren_Assigned.DataSource, dgChildren_Assigned.DataMember).Count()
+            If lnumrecord_current <= 0 Then Exit Sub
             If lnumrecord_current > 0 Then
                 ' With no DataMember this is the same currency manager as the one counted above,
                 ' but only while DataMember stays empty.
