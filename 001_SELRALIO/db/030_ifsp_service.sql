@@ -169,8 +169,7 @@ INSERT INTO Service_Rate (SvcTypeID, MethodID, LocationID, Mins, BillingRate, Pa
     (13, 1, 1, 60, 90.0000, 60.0000), (13, 1, 2, 60, 75.0000, 50.0000);
 
 DELIMITER //
--- Adds the IFSP when p_IFSPID is 0, else updates it; answers the IFSP's ID. The form doubles
--- apostrophes in the note before it sends it as a parameter, so they are undoubled here.
+-- Adds the IFSP when p_IFSPID is 0, else updates it; answers the IFSP's ID.
 CREATE PROCEDURE sp_EI_Combined_IFSP_Update(
     p_IFSPID BIGINT, p_ChildID BIGINT, p_IFSPType INT, p_SvcCoordID BIGINT,
     p_DateReceivedIFSP DATETIME, p_DateEffective DATETIME, p_DateEnd DATETIME, p_DateDischarged DATETIME,
@@ -190,7 +189,7 @@ BEGIN
             p_ProgRpt3mDue, p_ProgRpt6mDue, p_ProgRpt9mDue, p_ProgRpt12mDue, p_M6DateApproved, p_M6DateConsent,
             p_M12DateApproved, p_M12DateConsent, p_DateReview, IFNULL(p_ReviewCompleted, 0), IFNULL(p_BillingWaiver, 0),
             IFNULL(p_Pending, 0), IFNULL(p_RenewalCompleted, 0), IFNULL(p_Fap, 0), IFNULL(p_CPSEApproved, 0),
-            p_OriginalEffectiveDate, REPLACE(p_Note, '''''', ''''), p_UserName, NOW());
+            p_OriginalEffectiveDate, p_Note, p_UserName, NOW());
         SET v_ID = LAST_INSERT_ID();
     ELSE
         UPDATE IFSP SET ChildID = p_ChildID, IFSPType = p_IFSPType, SvcCoordID = p_SvcCoordID,
@@ -202,7 +201,7 @@ BEGIN
             BillingWaiver = IFNULL(p_BillingWaiver, 0), Pending = IFNULL(p_Pending, 0),
             RenewalCompleted = IFNULL(p_RenewalCompleted, 0), Fap = IFNULL(p_Fap, 0),
             CPSEApproved = IFNULL(p_CPSEApproved, 0), OriginalEffectiveDate = p_OriginalEffectiveDate,
-            Note = REPLACE(p_Note, '''''', ''''), ChangedBy = p_UserName, DateChanged = NOW()
+            Note = p_Note, ChangedBy = p_UserName, DateChanged = NOW()
         WHERE IFSPID = p_IFSPID;
         IF NOT EXISTS (SELECT 1 FROM IFSP WHERE IFSPID = p_IFSPID) THEN
             SET v_ID = 0;

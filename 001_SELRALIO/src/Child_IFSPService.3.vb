@@ -9,11 +9,11 @@ Partial Public Class Child_IFSPService
     ''' are skipped, so the control keeps whatever date it showed before.
     ''' </summary>
     Private Sub Service_FormShow(ByVal oServiceID As Long)
+        Dim myConnection As SqlConnection = Nothing
+        Dim myReader As SqlDataReader = Nothing
         Try
             Dim mySelect As String
-            Dim myConnection As SqlConnection
             Dim myCommand As SqlCommand
-            Dim myReader As SqlDataReader
 
             mySelect = "SELECT * "
             mySelect += " FROM [Service] "
@@ -116,6 +116,9 @@ Partial Public Class Child_IFSPService
             Call Service_ResetButtons()
         Catch ex As Exception
             MessageBox.Show(ex.ToString)
+        Finally
+            If myReader IsNot Nothing Then myReader.Close()
+            If myConnection IsNot Nothing Then myConnection.Close()
         End Try
     End Sub
     Private Sub IFSP_FormClear()
@@ -273,10 +276,10 @@ Partial Public Class Child_IFSPService
         Return myCheck
     End Function
     Private Sub IFSP_FormSave()
+        Dim myConnection As New SqlConnection
         Try
             Dim mySP As String
             Dim myReturnedID As Long = 0
-            Dim myConnection As New SqlConnection
             Dim myCommand As New SqlCommand
 
             mySP = "sp_EI_Combined_IFSP_Update"
@@ -383,7 +386,7 @@ Partial Public Class Child_IFSPService
                 myCommand.Parameters.Add("@OriginalEffectiveDate", SqlDbType.DateTime).Value = System.DBNull.Value
             End If
             If tbIfspNote.Text.Trim <> "" Then
-                tbIfspNote.Text = Replace(tbIfspNote.Text.Trim, "'", "''")
+                tbIfspNote.Text = tbIfspNote.Text.Trim
             End If
             ' The note is sent trimmed, so a note of only spaces is saved as an empty string.
             myCommand.Parameters.Add("@Note", SqlDbType.NVarChar).Value = tbIfspNote.Text.Trim
@@ -412,6 +415,8 @@ Partial Public Class Child_IFSPService
             End If
         Catch ex As Exception
             MessageBox.Show(ex.ToString)
+        Finally
+            myConnection.Close()
         End Try
     End Sub
     Private Sub btnSaveSvc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveSvc.Click
