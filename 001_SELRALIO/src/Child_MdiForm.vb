@@ -187,14 +187,14 @@ Public Class Child_MdiForm
     End Sub
 
     Private Sub Display_SelectedCase(ByVal mChildID As Long)
+        Dim sqlConn As SqlClient.SqlConnection = Nothing
+        Dim rdr1 As SqlDataReader = Nothing
 
         Try
             Dim sqlCmd As SqlCommand
-            Dim sqlConn As SqlClient.SqlConnection
             ' Sent as command text, so @ChildID is bound by name inside the text rather than as a
             ' stored-procedure parameter.
             Dim sqlCmdTxt As String = "sp_EI_Display_Child_Info @ChildID"
-            Dim rdr1 As SqlDataReader
 
             sqlConn = New SqlClient.SqlConnection(gConStr)
             sqlConn.Open()
@@ -211,6 +211,9 @@ Public Class Child_MdiForm
             sqlConn.Close()
         Catch ex As Exception
             MessageBox.Show(ex.ToString)
+        Finally
+            If rdr1 IsNot Nothing Then rdr1.Close()
+            If sqlConn IsNot Nothing Then sqlConn.Close()
         End Try
 
     End Sub
@@ -242,6 +245,7 @@ Public Class Child_MdiForm
     Private Sub GetFormImage()
 
         Dim g As Graphics = Me.CreateGraphics()
+        If formImage IsNot Nothing Then formImage.Dispose()
         formImage = New Bitmap(Me.Size.Width, Me.Size.Height, g)
         Dim fg As Graphics = Graphics.FromImage(formImage)
         Dim dc1 As IntPtr = g.GetHdc()
@@ -261,6 +265,8 @@ Public Class Child_MdiForm
         ' Each HDC must be released before its Graphics object is used again.
         g.ReleaseHdc(dc1)
         fg.ReleaseHdc(dc2)
+        g.Dispose()
+        fg.Dispose()
 
     End Sub
 #End Region
