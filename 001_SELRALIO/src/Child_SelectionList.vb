@@ -393,7 +393,7 @@ Public Class Child_SelectionList
         Try
             Dim itemCount As Integer
             ' When the grid is empty or has no current row, gChildID and the name fields keep
-            ' whatever values they already hold, and the record form is opened with those.
+            ' whatever values they already hold, and no record form is opened.
             itemCount = Me.dgChild_Selections.BindingContext(Me.dgChild_Selections.DataSource, Me.dgChild_Selections.DataMember).Count
 
             If itemCount > 0 Then
@@ -406,7 +406,11 @@ Public Class Child_SelectionList
                     gChildID = CType(curRecord, Child_Selection).ChildID
                     gChildLastName = CType(curRecord, Child_Selection).LastName.ToString()
                     gChildFirstName = CType(curRecord, Child_Selection).FirstName.ToString()
+                Else
+                    Exit Sub
                 End If
+            Else
+                Exit Sub
             End If
             Dim MdiForm As Child_MdiForm = New Child_MdiForm(gChildID, 0, 0L, 0L)
             MdiForm.Text = "Child: " & gChildLastName.ToString() & ", " & gChildFirstName.ToString()
