@@ -1,7 +1,7 @@
 Public Class Child_SimpleSearch
     Private Sub btnSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearch.Click
+        Dim oSqlConnection1 As System.Data.SqlClient.SqlConnection = Nothing
         Try
-            Dim oSqlConnection1 As System.Data.SqlClient.SqlConnection
             Dim oSqlDataAdapter1 As System.Data.SqlClient.SqlDataAdapter
             Dim oDataSet1 As System.Data.DataSet
             Dim sSql As String
@@ -69,9 +69,13 @@ Public Class Child_SimpleSearch
             Application.DoEvents()
             Me.Cursor = Cursors.Default
         Catch ex As Exception
-            ' Any failure is swallowed here and only the cursor is restored, so the grids keep
-            ' whatever state they had reached.
+            ' On failure the connection is closed, the list is cleared and the error is shown.
+            If oSqlConnection1 IsNot Nothing Then oSqlConnection1.Close()
+            UltraGrid1.DataSource = Nothing
+            lblCounts.Text = "0"
+            btnOpenMdiForm.Enabled = False
             Me.Cursor = Cursors.Default
+            MsgBox(ex.ToString)
         End Try
     End Sub
 
@@ -80,11 +84,11 @@ Public Class Child_SimpleSearch
     ''' it empty.
     ''' </summary>
     Private Sub Load_Service(ByVal oChildID As Long)
+        Dim oSqlConnection1 As System.Data.SqlClient.SqlConnection = Nothing
         Try
             Me.Cursor = Cursors.WaitCursor
             Application.DoEvents()
 
-            Dim oSqlConnection1 As System.Data.SqlClient.SqlConnection
             Dim oSqlDataAdapter1 As System.Data.SqlClient.SqlDataAdapter
             Dim oDataSet1 As System.Data.DataSet
             Dim sSql As String
@@ -121,7 +125,9 @@ Public Class Child_SimpleSearch
             Application.DoEvents()
             Me.Cursor = Cursors.Default
         Catch ex As Exception
+            If oSqlConnection1 IsNot Nothing Then oSqlConnection1.Close()
             Me.Cursor = Cursors.Default
+            MsgBox(ex.ToString)
         End Try
     End Sub
 
@@ -129,11 +135,11 @@ Public Class Child_SimpleSearch
     ''' Fills the evaluations grid for one child, in the same way as Load_Service.
     ''' </summary>
     Private Sub Load_Evaluation(ByVal oChildID As Long)
+        Dim oSqlConnection1 As System.Data.SqlClient.SqlConnection = Nothing
         Try
             Me.Cursor = Cursors.WaitCursor
             Application.DoEvents()
 
-            Dim oSqlConnection1 As System.Data.SqlClient.SqlConnection
             Dim oSqlDataAdapter1 As System.Data.SqlClient.SqlDataAdapter
             Dim oDataSet1 As System.Data.DataSet
             Dim sSql As String
@@ -167,7 +173,9 @@ Public Class Child_SimpleSearch
             Application.DoEvents()
             Me.Cursor = Cursors.Default
         Catch ex As Exception
+            If oSqlConnection1 IsNot Nothing Then oSqlConnection1.Close()
             Me.Cursor = Cursors.Default
+            MsgBox(ex.ToString)
         End Try
     End Sub
 
