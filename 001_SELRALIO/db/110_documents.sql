@@ -15,18 +15,17 @@ CREATE TABLE ChildSupervisionNote (
 );
 
 DELIMITER //
--- The form doubles apostrophes in the note before it sends it as a parameter, so they are undoubled
--- here. Insert and update answer the note's ID (> 0 means saved; no row: not saved).
+-- Insert and update answer the note's ID (> 0 means saved; no row: not saved).
 CREATE PROCEDURE sp_EI_Child_SupervisionNote_Insert(p_ChildID BIGINT, p_Note LONGTEXT, p_UserName VARCHAR(50))
 BEGIN
     INSERT INTO ChildSupervisionNote (ChildID, Note, EnteredBy, DateEntered)
-    VALUES (p_ChildID, REPLACE(p_Note, '''''', ''''), p_UserName, NOW());
+    VALUES (p_ChildID, p_Note, p_UserName, NOW());
     SELECT LAST_INSERT_ID() AS ID;
 END //
 
 CREATE PROCEDURE sp_EI_Child_SupervisionNote_Update(p_ID BIGINT, p_Note LONGTEXT)
 BEGIN
-    UPDATE ChildSupervisionNote SET Note = REPLACE(p_Note, '''''', '''') WHERE ID = p_ID AND DateDeleted IS NULL;
+    UPDATE ChildSupervisionNote SET Note = p_Note WHERE ID = p_ID AND DateDeleted IS NULL;
     SELECT ID FROM ChildSupervisionNote WHERE ID = p_ID AND DateDeleted IS NULL;
 END //
 

@@ -16,10 +16,10 @@ Public Class Child_SupervisionNote
     End Sub
 
     Private Sub Display_SelectedCase()
+        Dim conn As SqlConnection = Nothing
         Try
             Dim cmd As SqlCommand
             Dim dr As SqlDataReader
-            Dim conn As SqlConnection
             Dim sSQL As String
             ' The procedure name plus "@ChildID" is run as command text, and SQL Server executes
             ' it as a call with that parameter.
@@ -43,6 +43,7 @@ Public Class Child_SupervisionNote
             dr.Close()
             conn.Close()
         Catch ex As Exception
+            If conn IsNot Nothing Then conn.Close()
             MessageBox.Show(ex.ToString)
         End Try
     End Sub
@@ -52,12 +53,12 @@ Public Class Child_SupervisionNote
     End Sub
 
     Private Sub btnInsertNote_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnInsertNote.Click
+        Dim conn As SqlConnection = Nothing
         Try
             ' A note made only of whitespace is rejected.
             If tbNote.Text.Trim <> "" Then
                 Dim sSQL As String = "sp_EI_Child_SupervisionNote_Insert "
                 Dim cmd As SqlCommand
-                Dim conn As SqlConnection
                 Dim returnValue As Long = 0
 
                 conn = New SqlConnection()
@@ -69,7 +70,7 @@ Public Class Child_SupervisionNote
                 conn.Open()
 
                 cmd.Parameters.Add("@ChildID", SqlDbType.BigInt).Value = CLng(tbChildID.Text)
-                cmd.Parameters.Add("@Note", SqlDbType.NVarChar).Value = Replace(Trim(tbNote.Text), "'", "''")
+                cmd.Parameters.Add("@Note", SqlDbType.NVarChar).Value = Trim(tbNote.Text)
                 cmd.Parameters.Add("@UserName", SqlDbType.NVarChar).Value = gUserName.ToString
 
                 returnValue = cmd.ExecuteScalar
@@ -90,11 +91,13 @@ Public Class Child_SupervisionNote
                 tbNote.Focus()
             End If
         Catch ex As Exception
+            If conn IsNot Nothing Then conn.Close()
             MessageBox.Show(ex.ToString)
         End Try
     End Sub
 
     Private Sub btnDeleteNote_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeleteNote.Click
+        Dim conn As SqlConnection = Nothing
         Try
             ' The button captions double as the form's mode flag. "Cancel" here means an edit is
             ' in progress, so any change to these caption strings must be made everywhere they are
@@ -115,7 +118,7 @@ Public Class Child_SupervisionNote
                     MySQLCmd.Parameters.AddWithValue("@ID", UltraGrid4Note.ActiveRow.Cells("ID").Value.ToString)
                     MySQLCmd.Parameters.AddWithValue("@UserName", gUserName.ToString)
 
-                    Dim conn As New SqlConnection(gConStr)
+                    conn = New SqlConnection(gConStr)
                     conn.Open()
                     MySQLCmd.Connection = conn
 
@@ -142,22 +145,24 @@ Public Class Child_SupervisionNote
                 tbNote.Focus()
             End If
         Catch ex As Exception
+            If conn IsNot Nothing Then conn.Close()
             MessageBox.Show(ex.ToString)
         End Try
     End Sub
 
     Private Sub btnEditNote_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEditNote.Click
+        Dim conn As SqlConnection = Nothing
         Try
             ' "Edit Note" loads the active row's note into the text box; "Save Note" writes it
             ' back.
             If btnEditNote.Text = "Edit Note" Then
+                If UltraGrid4Note.ActiveRow Is Nothing Then Exit Sub
                 If Not IsNothing(UltraGrid4Note.DataSource) Then
                     ' The note is fetched only when the bound list has rows.
                     Dim count As Integer = Me.UltraGrid4Note.BindingContext(UltraGrid4Note.DataSource, UltraGrid4Note.DataMember).Count
                     If count > 0 Then
                         Dim cmd As SqlCommand
                         Dim dr As SqlDataReader
-                        Dim conn As SqlConnection
                         Dim sSQL As String
                         sSQL = "SELECT Note "
                         sSQL = sSQL & " FROM [dbo].[ChildSupervisionNote] "
@@ -191,7 +196,6 @@ Public Class Child_SupervisionNote
 
                     Dim sSQL As String = "sp_EI_Child_SupervisionNote_Update"
                     Dim cmd As SqlCommand
-                    Dim conn As SqlConnection
                     Dim returnValue As Long = 0
 
                     conn = New SqlConnection()
@@ -203,7 +207,7 @@ Public Class Child_SupervisionNote
                     conn.Open()
 
                     cmd.Parameters.Add("@ID", SqlDbType.BigInt).Value = CLng(UltraGrid4Note.ActiveRow.Cells("ID").Value)
-                    cmd.Parameters.Add("@Note", SqlDbType.NVarChar).Value = Replace(Trim(tbNote.Text), "'", "''")
+                    cmd.Parameters.Add("@Note", SqlDbType.NVarChar).Value = Trim(tbNote.Text)
                     returnValue = cmd.ExecuteScalar
                     conn.Close()
                     System.Windows.Forms.Application.DoEvents()
@@ -228,15 +232,16 @@ Public Class Child_SupervisionNote
                 End If
             End If
         Catch ex As Exception
+            If conn IsNot Nothing Then conn.Close()
             MessageBox.Show(ex.ToString)
         End Try
     End Sub
 
     Private Sub Display_InitialSvcCoordInfo()
+        Dim conn As SqlConnection = Nothing
         Try
             Dim cmd As SqlCommand
             Dim dr As SqlDataReader
-            Dim conn As SqlConnection
             Dim sSQL As String
             sSQL = "sp_EI_Display_Child_InitialSvcCoord @ChildID"
             conn = New SqlConnection(gConStr)
@@ -255,6 +260,7 @@ Public Class Child_SupervisionNote
             dr.Close()
             conn.Close()
         Catch ex As Exception
+            If conn IsNot Nothing Then conn.Close()
             MessageBox.Show(ex.ToString)
         End Try
     End Sub
