@@ -117,6 +117,7 @@ Public Class ActivityNote2BillHistoryDao
         ' The fixed filter opens the WHERE clause for soft-deleted rows and the currently selected
         ' child, and TOP 1000 caps the result after the ORDER BY below is applied.
         Dim strSQL As String = "SELECT Top 1000 " & DB_COLS & " FROM dbo.ActivityNote2Bill " & " WHERE [Deleted] = 0 " & " AND ChildID = " & gSelectingChildID.ToString
+        Dim intFixedLen As Integer = strSQL.Length
         ' Setting this False up front joins every criterion with the comparitor, because the WHERE
         ' keyword is already in the statement.
         bFirstParam = False
@@ -213,6 +214,9 @@ Public Class ActivityNote2BillHistoryDao
         If searchParams.Comment IsNot Nothing Then
             strSQL = strSQL & IIf(bFirstParam, " WHERE ", comparitor) & "Comment LIKE @Comment"
             bFirstParam = False
+        End If
+        If strSQL.Length > intFixedLen Then
+            strSQL = strSQL.Substring(0, intFixedLen) & " AND (" & strSQL.Substring(intFixedLen + comparitor.Length) & ")"
         End If
         ' The search sorts by coordinator and name, not by the date order used by the unfiltered
         ' list.
