@@ -325,7 +325,7 @@ public static class TSql
                 items.RemoveRange(i, end - i);
                 items.Insert(i, new Tok(K.Ident, concat));
             }
-            else i = end - 1;
+            else if (operands.Count > 1 || !(items[i] is Tok c && c.Is("CASE"))) i = end - 1;   // a lone CASE: look inside it
         }
     }
 

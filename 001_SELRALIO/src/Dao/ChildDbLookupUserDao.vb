@@ -124,7 +124,8 @@ Namespace Dao
             Dim sbSql As New Text.StringBuilder
 
             sbSql.Append("Update dbo.UserLogin ")
-            sbSql.Append(" SET UserName = @UserName")
+            ' A UserName equal to the row's display text (as loaded by Find or List) keeps the stored login.
+            sbSql.Append(" SET UserName = CASE WHEN @UserName = Isnull(UserName,'') + ' - ' + Isnull(LastName,'') + ', ' + Isnull(FirstName,'') + ' ' +  CASE [Inactive] WHEN 1 THEN ' (Inactive)' ELSE '' END THEN UserName ELSE @UserName END")
             sbSql.Append(" WHERE UserID = @UserID")
 
             cmd = New SqlClient.SqlCommand(sbSql.ToString(), dbManager.GetSqlConnection(), dbManager.CurrentSqlTransaction)
