@@ -136,31 +136,34 @@ Public Class ChildSvcCoordActivityNoteDao
             & "@UserName"
 
         myCon = New SqlConnection(gConStr)
-        myCon.Open()
-        System.Windows.Forms.Application.DoEvents()
-        myCMD.Connection = myCon
-        myCMD.CommandText = sql
-        SqlHelper.AddInt64ToCommand(myCMD, "@ServiceID", objChildSvcCoordActivityNote.ServiceID)
-        SqlHelper.AddDateToCommand(myCMD, "@DateSvc", objChildSvcCoordActivityNote.DateSvc)
-        ' Times are sent as short-time text in the current culture, such as "2:30 PM" for 14:30
-        ' under en-US. A null time becomes an empty string.
-        SqlHelper.AddStringToCommand(myCMD, "@SvcTimeStart", String.Format("{0:t}", objChildSvcCoordActivityNote.SvcTimeStart))
-        SqlHelper.AddStringToCommand(myCMD, "@SvcTimeEnd", String.Format("{0:t}", objChildSvcCoordActivityNote.SvcTimeEnd))
-        SqlHelper2.AddNullableOfInt32ToCommand(myCMD, "@SvcDuration", objChildSvcCoordActivityNote.SvcDuration)
-        SqlHelper.AddBooleanToCommand(myCMD, "@NonBillable", objChildSvcCoordActivityNote.NonBillable)
-        SqlHelper2.AddNullableOfInt32ToCommand(myCMD, "@ContactCodeID", objChildSvcCoordActivityNote.ContactCodeID)
-        SqlHelper.AddStringToCommand(myCMD, "@ContactCode", objChildSvcCoordActivityNote.ContactCode)
-        SqlHelper.AddStringToCommand(myCMD, "@SvcNote", objChildSvcCoordActivityNote.SvcNote.Trim)
-        SqlHelper.AddStringToCommand(myCMD, "@UserName", gUserName.ToString)
-        ' 0 means the command never times out.
-        myCMD.CommandTimeout = 0
-        ' The first column of the first row returned by the procedure is taken as the new note's
-        ' ID. If no row comes back, intRec stays 0.
-        intRec = myCMD.ExecuteScalar
-        System.Windows.Forms.Application.DoEvents()
+        Try
+            myCon.Open()
+            System.Windows.Forms.Application.DoEvents()
+            myCMD.Connection = myCon
+            myCMD.CommandText = sql
+            SqlHelper.AddInt64ToCommand(myCMD, "@ServiceID", objChildSvcCoordActivityNote.ServiceID)
+            SqlHelper.AddDateToCommand(myCMD, "@DateSvc", objChildSvcCoordActivityNote.DateSvc)
+            ' Times are sent as short-time text in the current culture, such as "2:30 PM" for 14:30
+            ' under en-US. A null time becomes an empty string.
+            SqlHelper.AddStringToCommand(myCMD, "@SvcTimeStart", String.Format("{0:t}", objChildSvcCoordActivityNote.SvcTimeStart))
+            SqlHelper.AddStringToCommand(myCMD, "@SvcTimeEnd", String.Format("{0:t}", objChildSvcCoordActivityNote.SvcTimeEnd))
+            SqlHelper2.AddNullableOfInt32ToCommand(myCMD, "@SvcDuration", objChildSvcCoordActivityNote.SvcDuration)
+            SqlHelper.AddBooleanToCommand(myCMD, "@NonBillable", objChildSvcCoordActivityNote.NonBillable)
+            SqlHelper2.AddNullableOfInt32ToCommand(myCMD, "@ContactCodeID", objChildSvcCoordActivityNote.ContactCodeID)
+            SqlHelper.AddStringToCommand(myCMD, "@ContactCode", objChildSvcCoordActivityNote.ContactCode)
+            SqlHelper.AddStringToCommand(myCMD, "@SvcNote", objChildSvcCoordActivityNote.SvcNote.Trim)
+            SqlHelper.AddStringToCommand(myCMD, "@UserName", gUserName.ToString)
+            ' 0 means the command never times out.
+            myCMD.CommandTimeout = 0
+            ' The first column of the first row returned by the procedure is taken as the new note's
+            ' ID. If no row comes back, intRec stays 0.
+            intRec = myCMD.ExecuteScalar
+            System.Windows.Forms.Application.DoEvents()
 
-        myCMD = Nothing
-        myCon.Close()
+            myCMD = Nothing
+        Finally
+            myCon.Close()
+        End Try
 
         ' Writes the new ID back onto the caller's object.
         objChildSvcCoordActivityNote.Id = Convert.ToInt64(intRec)
@@ -195,17 +198,17 @@ Public Class ChildSvcCoordActivityNoteDao
         ' The stored start time takes its date from DateSvc and only its time of day from
         ' SvcTimeStart. For example, DateSvc 3/5/2014 and SvcTimeStart 9:15 AM give "3/5/2014 9:15
         ' AM" under en-US settings. Both parts are formatted and parsed in the current culture.
-        If IsDate(String.Format("{0:d}", objChildSvcCoordActivityNote.DateSvc) & " " & String.Format("{0:t}", objChildSvcCoordActivityNote.SvcTimeStart)) Then
+        If String.Format("{0:t}", objChildSvcCoordActivityNote.SvcTimeStart) <> "" AndAlso IsDate(String.Format("{0:d}", objChildSvcCoordActivityNote.DateSvc) & " " & String.Format("{0:t}", objChildSvcCoordActivityNote.SvcTimeStart)) Then
             SqlHelper2.AddNullableOfDateTimeToCommand(addCommand, "@SvcTimeStart", CDate(String.Format("{0:d}", objChildSvcCoordActivityNote.DateSvc) & " " & String.Format("{0:t}", objChildSvcCoordActivityNote.SvcTimeStart)))
         Else
-            SqlHelper2.AddNullableOfDateTimeToCommand(addCommand, "@SvcTimeStart", CDate(""))
+            SqlHelper2.AddNullableOfDateTimeToCommand(addCommand, "@SvcTimeStart", Nothing)
         End If
         ' The caption keeps the same short-time text that was used to build SvcTimeStart.
         SqlHelper.AddStringToCommand(addCommand, "@SvcTimeStartCaption", String.Format("{0:t}", objChildSvcCoordActivityNote.SvcTimeStart))
-        If IsDate(String.Format("{0:d}", objChildSvcCoordActivityNote.DateSvc) & " " & String.Format("{0:t}", objChildSvcCoordActivityNote.SvcTimeEnd)) Then
+        If String.Format("{0:t}", objChildSvcCoordActivityNote.SvcTimeEnd) <> "" AndAlso IsDate(String.Format("{0:d}", objChildSvcCoordActivityNote.DateSvc) & " " & String.Format("{0:t}", objChildSvcCoordActivityNote.SvcTimeEnd)) Then
             SqlHelper2.AddNullableOfDateTimeToCommand(addCommand, "@SvcTimeEnd", CDate(String.Format("{0:d}", objChildSvcCoordActivityNote.DateSvc) & " " & String.Format("{0:t}", objChildSvcCoordActivityNote.SvcTimeEnd)))
         Else
-            SqlHelper2.AddNullableOfDateTimeToCommand(addCommand, "@SvcTimeEnd", CDate(""))
+            SqlHelper2.AddNullableOfDateTimeToCommand(addCommand, "@SvcTimeEnd", Nothing)
         End If
 
         SqlHelper.AddStringToCommand(addCommand, "@SvcTimeEndCaption", String.Format("{0:t}", objChildSvcCoordActivityNote.SvcTimeEnd))
