@@ -77,7 +77,8 @@ Public Class SvcCoordLookupDao
     Public Function UpdateSvcCoordLookup(ByVal objSvcCoordLookup As SvcCoordLookup) As Integer
         Dim sql As New StringBuilder()
         sql.Append("Update dbo.SvcCoord ")
-        sql.Append(" SET LastName = @LastName")
+        ' A value equal to the composed display text from the lookup queries keeps the stored name.
+        sql.Append(" SET LastName = CASE WHEN @LastName = Isnull(LastName,'') + ', ' + Isnull(FirstName,'') + CASE [Inactive] WHEN 1 THEN ' (Inactive)' ELSE '' END THEN LastName ELSE @LastName END")
         sql.Append(" WHERE SvcCoordID = @SvcCoordID")
         Dim comm As New SqlCommand(sql.ToString(), dbManager.GetSqlConnection, dbManager.CurrentSqlTransaction)
         SqlHelper.AddStringToCommand(comm, "@LastName", objSvcCoordLookup.LastName)
