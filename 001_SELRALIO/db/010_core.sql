@@ -59,16 +59,6 @@ CREATE TABLE SvcCoord_Report (
     Inactive    TINYINT(1) NOT NULL DEFAULT 0
 );
 
-CREATE TABLE ClinicianReport (
-    ReportID    INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
-    PositionID  INT NULL,
-    ReportName  VARCHAR(150) NULL,
-    ReportDesc  VARCHAR(250) NULL,
-    ReportFile  VARCHAR(250) NULL,
-    Note        VARCHAR(250) NULL,
-    Inactive    TINYINT(1) NOT NULL DEFAULT 0
-);
-
 -- The signed-in user is the operating system's user name, looked up in UserName.
 -- IsAdministrator: 1 = administrator (the value of gIsAdministrator).
 CREATE TABLE Clinician (

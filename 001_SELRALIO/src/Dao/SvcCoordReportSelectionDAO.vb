@@ -61,7 +61,7 @@ Public Class SvcCoordReportSelectionDao
 	    Try
             ' This query has no Inactive filter, so it can return a report that the list leaves
             ' out.
-            Dim sql As String = "SELECT ReportID, PositionID, ReportName, ReportDesc, ReportFile, Note FROM dbo.ClinicianReport " _
+            Dim sql As String = "SELECT ReportID, PositionID, ReportName, ReportDesc, ReportFile, Note FROM [dbo].[SvcCoord_Report] " _
                 & " WHERE ReportID = @ReportID"
             Dim comm As New SqlCommand(sql, dbManager.GetSqlConnection, dbManager.CurrentSqlTransaction)
             SqlHelper.AddIntegerToCommand(comm, "@ReportID", reportID)
@@ -78,7 +78,7 @@ Public Class SvcCoordReportSelectionDao
     End Function
 
     Public Function DeleteSvcCoordReportSelection(ByVal reportID As Integer) As Integer
-        Dim sql As String = "DELETE FROM dbo.ClinicianReport " _
+        Dim sql As String = "DELETE FROM [dbo].[SvcCoord_Report] " _
             & " WHERE ReportID = @ReportID"
         Dim comm As New SqlCommand(sql, dbManager.GetSqlConnection, dbManager.CurrentSqlTransaction)
         SqlHelper.AddIntegerToCommand(comm, "@ReportID", reportID)
