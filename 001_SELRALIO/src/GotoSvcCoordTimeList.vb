@@ -294,6 +294,7 @@ Public Class GotoSvcCoordTimeList
             ' The table style is not rebuilt here, so the list must be of the same type that
             ' LoadTable mapped.
             dgGotoSvcCoordTimes.DataSource = dao.ListGotoSvcCoordTimes()
+            SetActionButtons(0)
         Catch ex As Exception
             ExceptionDialogBox.ShowExceptionDialog(ex, "Error Refreshing Data")
         Finally
@@ -316,10 +317,10 @@ Public Class GotoSvcCoordTimeList
 
     Private Sub Display_SelectedCase()
         'retrieving all infomation related to the selected Case
+        Dim sqlCon As SqlConnection = Nothing
         Try
             Dim sqlStr As String
             Dim sqlCmd As SqlCommand
-            Dim sqlCon As SqlConnection
             Dim sqlRst As SqlDataReader
 
 
@@ -344,6 +345,10 @@ Public Class GotoSvcCoordTimeList
             sqlCon.Close()
         Catch ex As Exception
             MessageBox.Show(ex.ToString)
+        Finally
+            If sqlCon IsNot Nothing Then
+                sqlCon.Close()
+            End If
         End Try
     End Sub
 
