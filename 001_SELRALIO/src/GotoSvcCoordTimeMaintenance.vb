@@ -292,19 +292,20 @@ Public Class GotoSvcCoordTimeMaintenance
             Dim strQuery3_DateSvc As String
             strQuery3_DateSvc = "Select [DateSvc] FROM [Activity] WHERE [ActivityID] = @ActivityID"
 
-            Dim myCon As New SqlConnection(gConStr)
-            myCon.Open()
-            Dim myCommand As New SqlCommand(strQuery3_DateSvc, myCon)
-            myCommand.Parameters.AddWithValue("@ActivityID", oActivityID)
-            Dim myReader As SqlDataReader
+            Using myCon As New SqlConnection(gConStr)
+                myCon.Open()
+                Dim myCommand As New SqlCommand(strQuery3_DateSvc, myCon)
+                myCommand.Parameters.AddWithValue("@ActivityID", oActivityID)
 
-            myReader = myCommand.ExecuteReader()
-            If myReader.Read() Then
-                ' Stored as a short date so CalculateDuration can append a time to it.
-                Me.ndtpDateSvc.Text = CStr(myReader("DateSvc").ToShortDateString)
-            End If
-            myReader.Close()
-            myCon.Close()
+                Using myReader As SqlDataReader = myCommand.ExecuteReader()
+                    If myReader.Read() Then
+                        ' Stored as a short date so CalculateDuration can append a time to it.
+                        Me.ndtpDateSvc.Text = CStr(myReader("DateSvc").ToShortDateString)
+                    End If
+                    myReader.Close()
+                End Using
+                myCon.Close()
+            End Using
 
         Catch ex As Exception
             MessageBox.Show(ex.ToString())
