@@ -29,7 +29,7 @@ Namespace Models
 
             _matchAll = Boolean.Parse(values(0))
             _billStatus = StringHelper2.ToNullableOfInt32(values(1))
-            _billStatusDesc = values(2)
+            _billStatusDesc = String.Join(VALUE_DELIMITER, values, 2, values.Length - 2)
 
         End Sub
 
