@@ -19,6 +19,7 @@ Public Class UserChangePassword
         Me.txtPassword.Focus()
     End Sub
     Private Sub btnSubmit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSubmit.Click
+        Dim NewConnection As SqlClient.SqlConnection = Nothing
         Try
             'Check if there is no blank information
             'Attempt to change the password
@@ -43,7 +44,6 @@ Public Class UserChangePassword
             Dim NewCommand As New SqlClient.SqlCommand
             Dim tRows As Long
             Dim tSQLStmt As String = ""
-            Dim NewConnection As SqlClient.SqlConnection
 
             tSQLStmt = "UPDATE [dbo].[Clinician] " & _
                 " SET [Password] = @NewPassword " & _
@@ -77,6 +77,10 @@ Public Class UserChangePassword
             NewConnection.Close()
         Catch ex As Exception
             MessageBox.Show(ex.ToString)
+        Finally
+            If NewConnection IsNot Nothing Then
+                NewConnection.Dispose()
+            End If
         End Try
     End Sub
     Private Sub txtPassword_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtPassword.KeyDown
