@@ -77,9 +77,10 @@ Public Class ActivityNote2BillHistoryList
     End Sub
 
     Private Sub Display_SelectedCase()
+        Dim conChildInfo As SqlConnection = Nothing
         Try
             ' The child's header; if no row comes back, the labels keep their text.
-            Dim conChildInfo As SqlConnection = New SqlConnection(gConStr)
+            conChildInfo = New SqlConnection(gConStr)
             conChildInfo.Open()
             Dim cmdChildInfo As SqlCommand = New SqlCommand("EXEC sp_EI_Display_Child_Info @ChildID", conChildInfo)
             cmdChildInfo.Parameters.AddWithValue("@ChildID", mChildID)
@@ -95,6 +96,7 @@ Public Class ActivityNote2BillHistoryList
             drChildInfo.Close()
             conChildInfo.Close()
         Catch ex As Exception
+            If conChildInfo IsNot Nothing Then conChildInfo.Close()
             MessageBox.Show(ex.ToString())
         End Try
     End Sub

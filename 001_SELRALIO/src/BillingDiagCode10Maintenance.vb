@@ -127,6 +127,7 @@ Public Class BillingDiagCode10Maintenance
 
     Public Function SaveChanges() As Boolean Implements IxlaZo.Windows.IPersistentForm.SaveChanges
         Dim dbMgr As New IxlaZo.Sql.DatabaseManager
+        Dim cn As System.Data.SqlClient.SqlConnection = Nothing
 
         Try
             ' When validation fails, this returns False before any database work.
@@ -136,7 +137,6 @@ Public Class BillingDiagCode10Maintenance
             ' Check for duplicate Billing Diag Code10
             If addMode Then
                 Dim strSQL As String
-                Dim cn As System.Data.SqlClient.SqlConnection
                 Dim cms As System.Data.SqlClient.SqlCommand
                 Dim dr As System.Data.SqlClient.SqlDataReader
 
@@ -191,6 +191,7 @@ Public Class BillingDiagCode10Maintenance
             Return False
 
         Finally
+            If cn IsNot Nothing Then cn.Close()
             dbMgr.CloseConnection()
         End Try
 

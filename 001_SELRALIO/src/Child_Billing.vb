@@ -39,8 +39,9 @@ Partial Public Class Child_Billing
 
 #Region "Loading"
     Private Sub Display_SelectedCase()
+        Dim conn As SqlConnection = Nothing
         Try
-            Dim conn As New SqlConnection(gConStr)
+            conn = New SqlConnection(gConStr)
             conn.Open()
             Dim cmd As New SqlCommand("sp_EI_Display_Child_Info @ChildID", conn)
             cmd.Parameters.AddWithValue("@ChildID", CLng(tbChildID.Text))
@@ -57,6 +58,7 @@ Partial Public Class Child_Billing
             dr.Close()
             conn.Close()
         Catch ex As Exception
+            If conn IsNot Nothing Then conn.Close()
             MessageBox.Show(ex.ToString)
         End Try
     End Sub

@@ -41,8 +41,9 @@ Partial Class Child_Contact
     End Sub
 
     Private Sub Display_SelectedCase()
+        Dim conn As SqlConnection = Nothing
         Try
-            Dim conn As New SqlConnection(gConStr)
+            conn = New SqlConnection(gConStr)
             conn.Open()
             Dim cmd As New SqlCommand("sp_EI_Display_Child_Info @ChildID", conn)
             cmd.Parameters.AddWithValue("@ChildID", CLng(tbChildID.Text))
@@ -58,6 +59,7 @@ Partial Class Child_Contact
             dr.Close()
             conn.Close()
         Catch ex As Exception
+            If conn IsNot Nothing Then conn.Close()
             MessageBox.Show(ex.ToString)
         End Try
     End Sub
@@ -67,8 +69,9 @@ Partial Class Child_Contact
     ''' </summary>
     Private Sub Child_FormShow()
         mLoading = True
+        Dim myConnection As SqlConnection = Nothing
         Try
-            Dim myConnection As New SqlConnection(gConStr)
+            myConnection = New SqlConnection(gConStr)
             myConnection.Open()
             Dim myCommand As New SqlCommand("SELECT * FROM [Child] WHERE [ChildID] = @ChildID", myConnection)
             myCommand.Parameters.AddWithValue("@ChildID", CLng(tbChildID.Text))
@@ -140,6 +143,7 @@ Partial Class Child_Contact
             myConnection.Close()
             Call Child_ResetButtons(False)
         Catch ex As Exception
+            If myConnection IsNot Nothing Then myConnection.Close()
             MessageBox.Show(ex.ToString)
         Finally
             mLoading = False

@@ -34,8 +34,9 @@ Partial Public Class ClinicianPopupDetails
     End Sub
 
     Private Sub Clinician_FormShow()
+        Dim myConnection As SqlConnection = Nothing
         Try
-            Dim myConnection As New SqlConnection(gConStr)
+            myConnection = New SqlConnection(gConStr)
             myConnection.Open()
             Dim myCommand As New SqlCommand("SELECT * FROM [dbo].[Clinician] WHERE [ClinicianID] = @ClinicianID", myConnection)
             myCommand.Parameters.AddWithValue("@ClinicianID", CLng(tbClinicianID.Text))
@@ -86,6 +87,7 @@ Partial Public Class ClinicianPopupDetails
             myReader.Close()
             myConnection.Close()
         Catch ex As Exception
+            If myConnection IsNot Nothing Then myConnection.Close()
             MessageBox.Show(ex.ToString)
         End Try
     End Sub
