@@ -76,14 +76,14 @@ Public Class BillingPmtIssueReasonList
 
         Dim dataExists As Boolean = ((CType(dgBillingPmtIssueReasons.DataSource, System.Collections.ICollection).Count + actionItemDifference) <> 0)
 
-        btnEdit.Enabled = True
-        dgBillingPmtIssueReasons.ShowEditMenu = True
+        btnEdit.Enabled = dataExists
+        dgBillingPmtIssueReasons.ShowEditMenu = dataExists
 
-        ' Delete button and delete menu are enabled only when gIsAdministrator is exactly 1; any
-        ' other value disables both.
+        ' Delete button and delete menu are enabled only when rows exist and gIsAdministrator is
+        ' exactly 1; any other value disables both.
         If gIsAdministrator = 1 Then
-            btnDelete.Enabled = True
-            dgBillingPmtIssueReasons.ShowDeleteMenu = True
+            btnDelete.Enabled = dataExists
+            dgBillingPmtIssueReasons.ShowDeleteMenu = dataExists
         Else
             btnDelete.Enabled = False
             dgBillingPmtIssueReasons.ShowDeleteMenu = False
@@ -233,9 +233,10 @@ Public Class BillingPmtIssueReasonList
             'Set the Cursor to Wait, this is a long process.
             Me.Cursor = Cursors.WaitCursor
             Dim billingPmtIssueReasonDao As New BillingPmtIssueReasonDao(databaseMgr)
-            ' Only the DataSource is replaced; the table style and action buttons set in LoadTable
-            ' stay as they were. If listing throws, the grid keeps its previous data.
+            ' Only the DataSource is replaced; the table style set in LoadTable stays as it was. If
+            ' listing throws, the grid keeps its previous data.
             dgBillingPmtIssueReasons.DataSource = billingPmtIssueReasonDao.ListBillingPmtIssueReasons()
+            SetActionButtons(0)
         Catch ex As Exception
             ExceptionDialogBox.ShowExceptionDialog(ex, "Error Refreshing Data")
         Finally
