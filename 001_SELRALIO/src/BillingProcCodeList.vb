@@ -325,6 +325,7 @@ Public Class BillingProcCodeList
             Else
                 dgBillingProcCodes.DataSource = billingProcCodeDao.ListBillingProcCodes()
             End If
+            SetActionButtons(0)
 
             Dim numRows As Integer = dgBillingProcCodes.BindingContext(dgBillingProcCodes.DataSource, dgBillingProcCodes.DataMember).Count
             lblCount.Text = numRows.ToString()
