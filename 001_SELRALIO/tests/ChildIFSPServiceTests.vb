@@ -67,6 +67,7 @@ Public Class ChildIFSPServiceTests
         f.tbMins.Text = "45"
         f.ndtpDateEnd.Text = D(2014, 1, 31)
         Assert.Equal("", Click(f.btnSaveSvc) & Click(f.btnSaveIFSP))
+        Assert.Equal("Mom's request", f.tbIfspNote.Text)
         f.Close()
 
         f = Open()

@@ -127,6 +127,12 @@ Public Class ChildSearchTests
             Assert.Equal("Child: Due" & tag & ", Cy", record.Text)
             Assert.Equal({"Child_Contact"}, ChildNames(record))
             record.Close()
+
+            gUserName = "none" & tag
+            f.btnRefresh.PerformClick()
+            Assert.Empty(ids())
+            f.btnOpenMdiForm.PerformClick()
+            Assert.Empty(OpenForms(Of Child_MdiForm)())
         End Using
     End Sub
 

@@ -30,6 +30,8 @@ Public Class ChildSupervisionNoteTests
 
     <Fact>
     Public Sub ABlankNoteIsRefused()
+        form.btnEditNote.PerformClick()
+        Assert.Equal("Edit Note", form.btnEditNote.Text)
         form.tbNote.Text = "  "
         Assert.Equal({"Please enter your note ... "}, Messages(Sub() form.btnInsertNote.PerformClick()))
         Assert.Empty(Notes())

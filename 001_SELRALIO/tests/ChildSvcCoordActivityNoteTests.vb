@@ -69,8 +69,10 @@ Public Class ChildSvcCoordActivityNoteTests
         Dim childID As Long = NewChild()
         Dim serviceID As Long = NewScService(childID)
         Using list = OpenList(childID)
+            Assert.False(list.btnEdit.Enabled)
             Assert.Empty(EnterNote(Sub() list.btnNew.PerformClick(), "03/05/2024", "02:30 PM", "03:15 PM", "Called the parent"))
             list.btnRefresh.PerformClick()
+            Assert.True(list.btnEdit.Enabled)
             Dim note = Notes(list).Single()
             Assert.Equal(serviceID, note.ServiceID)
             Assert.Equal(childID, note.ChildID)
@@ -181,5 +183,8 @@ Public Class ChildSvcCoordActivityNoteTests
             Dim rows = CType(history.dgActivityNote2BillsHistory.DataSource, IList(Of ActivityNote2BillHistory))
             Assert.Equal({billA}, rows.Select(Function(r) r.BillNum).ToArray())
         End Using
+        gSelectingChildID = childA
+        Dim anyOf As New ActivityNote2BillHistorySearchCriteria With {.MatchAll = False, .TotalUnits = 3}
+        Assert.Empty(New ActivityNote2BillHistoryDao(New DatabaseManager()).ListActivityNote2BillsHistory(anyOf))
     End Sub
 End Class

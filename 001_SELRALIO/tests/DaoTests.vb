@@ -63,6 +63,15 @@ Public Class DaoTests
         Dim users As New ChildDbLookupUserDao(db)
         users.AddChildDbLookupUser(New ChildDbLookupUser With {.UserName = "u" & tag})
         Assert.Contains(users.ListChildDbLookupUsers(), Function(u) u.UserName = "u" & tag & " - ,  ")
+        Dim user = users.ListChildDbLookupUsers().Single(Function(u) u.UserName.StartsWith("u" & tag))
+        users.UpdateChildDbLookupUser(user)
+        Assert.Equal("u" & tag & " - ,  ", users.FindChildDbLookupUser(user.UserID).UserName)
+
+        Dim coords As New SvcCoordLookupDao(db)
+        coords.AddSvcCoordLookup(New SvcCoordLookup With {.LastName = "L" & tag})
+        Dim coord = coords.ListSvcCoordsLookup().Single(Function(c) c.LastName.StartsWith("L" & tag))
+        coords.UpdateSvcCoordLookup(coord)
+        Assert.Equal("L" & tag & ", ", coords.FindSvcCoordLookup(coord.SvcCoordID).LastName)
     End Sub
 
     <Fact>
@@ -74,8 +83,13 @@ Public Class DaoTests
             cmd.Parameters.AddWithValue("@I", "X" & tag)
             cmd.ExecuteNonQuery()
         End Using
-        Dim names = New SvcCoordReportSelectionDao(New DatabaseManager()).ListSvcCoordReportSelections().Select(Function(r) r.ReportName).ToList()
+        Dim dao As New SvcCoordReportSelectionDao(New DatabaseManager())
+        Dim names = dao.ListSvcCoordReportSelections().Select(Function(r) r.ReportName).ToList()
         Assert.Contains("R" & tag, names)
         Assert.DoesNotContain("X" & tag, names)
+        Dim listed = dao.ListSvcCoordReportSelections().Single(Function(r) r.ReportName = "R" & tag)
+        Assert.Equal("R" & tag, dao.FindSvcCoordReportSelection(listed.ReportID).ReportName)
+        Assert.Equal(1, dao.DeleteSvcCoordReportSelection(listed.ReportID))
+        Assert.DoesNotContain("R" & tag, dao.ListSvcCoordReportSelections().Select(Function(r) r.ReportName))
     End Sub
 End Class

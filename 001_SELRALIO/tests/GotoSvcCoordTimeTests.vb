@@ -65,6 +65,14 @@ Public Class GotoSvcCoordTimeTests
         Assert.True(list.btnDelete.Enabled)
         Assert.Equal("Are you sure you want to delete this item?", Messages(Sub() list.btnDelete.PerformClick()).Single())
         Assert.Empty(Times())
+        Assert.False(list.btnEdit.Enabled)
+        add = Dialog()
+        add.ndtpSvcTimeStart.Text = "09:00 AM"
+        add.ndtpSvcTimeEnd.Text = "09:30 AM"
+        Assert.True(add.SaveChanges())
+        add.Dispose()
+        list.btnRefresh.PerformClick()
+        Assert.True(list.btnEdit.Enabled)
         list.Close()
     End Sub
 
