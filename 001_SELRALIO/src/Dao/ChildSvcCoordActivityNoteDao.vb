@@ -198,14 +198,14 @@ Public Class ChildSvcCoordActivityNoteDao
         ' The stored start time takes its date from DateSvc and only its time of day from
         ' SvcTimeStart. For example, DateSvc 3/5/2014 and SvcTimeStart 9:15 AM give "3/5/2014 9:15
         ' AM" under en-US settings. Both parts are formatted and parsed in the current culture.
-        If String.Format("{0:t}", objChildSvcCoordActivityNote.SvcTimeStart) <> "" AndAlso IsDate(String.Format("{0:d}", objChildSvcCoordActivityNote.DateSvc) & " " & String.Format("{0:t}", objChildSvcCoordActivityNote.SvcTimeStart)) Then
+        If objChildSvcCoordActivityNote.SvcTimeStart.HasValue AndAlso IsDate(String.Format("{0:d}", objChildSvcCoordActivityNote.DateSvc) & " " & String.Format("{0:t}", objChildSvcCoordActivityNote.SvcTimeStart)) Then
             SqlHelper2.AddNullableOfDateTimeToCommand(addCommand, "@SvcTimeStart", CDate(String.Format("{0:d}", objChildSvcCoordActivityNote.DateSvc) & " " & String.Format("{0:t}", objChildSvcCoordActivityNote.SvcTimeStart)))
         Else
             SqlHelper2.AddNullableOfDateTimeToCommand(addCommand, "@SvcTimeStart", Nothing)
         End If
         ' The caption keeps the same short-time text that was used to build SvcTimeStart.
         SqlHelper.AddStringToCommand(addCommand, "@SvcTimeStartCaption", String.Format("{0:t}", objChildSvcCoordActivityNote.SvcTimeStart))
-        If String.Format("{0:t}", objChildSvcCoordActivityNote.SvcTimeEnd) <> "" AndAlso IsDate(String.Format("{0:d}", objChildSvcCoordActivityNote.DateSvc) & " " & String.Format("{0:t}", objChildSvcCoordActivityNote.SvcTimeEnd)) Then
+        If objChildSvcCoordActivityNote.SvcTimeEnd.HasValue AndAlso IsDate(String.Format("{0:d}", objChildSvcCoordActivityNote.DateSvc) & " " & String.Format("{0:t}", objChildSvcCoordActivityNote.SvcTimeEnd)) Then
             SqlHelper2.AddNullableOfDateTimeToCommand(addCommand, "@SvcTimeEnd", CDate(String.Format("{0:d}", objChildSvcCoordActivityNote.DateSvc) & " " & String.Format("{0:t}", objChildSvcCoordActivityNote.SvcTimeEnd)))
         Else
             SqlHelper2.AddNullableOfDateTimeToCommand(addCommand, "@SvcTimeEnd", Nothing)
