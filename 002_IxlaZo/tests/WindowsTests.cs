@@ -45,6 +45,17 @@ namespace IxlaZo.Tests
 		}
 
 		[Fact]
+		public void ComboSetToTheTextShownForItsBlankSelectsTheBlank()
+		{
+			ComboBoxWithBlank combo = new ComboBoxWithBlank { BlankItemText = "(none)" };
+			combo.Data = new[] { "a", "b" };
+			combo.SelectedText = "b";
+			Assert.Equal(2, combo.SelectedIndex);
+			combo.SelectedText = "(none)";
+			Assert.Equal(0, combo.SelectedIndex);
+		}
+
+		[Fact]
 		public void ClassSorterOrdersByValueWithNullsFirstOrByLookupText()
 		{
 			Item a = new Item { Name = "a", Code = new NullableInt32(10) };
@@ -191,6 +202,10 @@ namespace IxlaZo.Tests
 				grid.AddRowItem(new Item { Name = "new" });
 				grid.EditRowItem();
 				Assert.Same(items[0], edited);
+				// A row added unsaved while the first row is current: Escape there keeps the first row.
+				grid.AddRowItem(new Item { Name = "unsaved" }, false);
+				grid.Press(Keys.Escape);
+				Assert.Equal(new[] { "new", "unsaved" }, items.Select(i => i.Name));
 			}
 		}
 
@@ -278,6 +293,8 @@ namespace IxlaZo.Tests
 				grid.MouseClick(1, 0);
 				grid.MouseClick(0, 1);
 				Assert.Empty(grid.SelectedItems);
+				grid.DataSource = null;
+				Assert.Null(grid.DataSource);
 			}
 		}
 

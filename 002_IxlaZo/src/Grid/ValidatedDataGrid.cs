@@ -177,7 +177,7 @@ namespace IxlaZo.Grid
 			}
 			set
 			{
-				if(SelectionMode && !(value is TypedListPropertyDecorator))
+				if(SelectionMode && value != null && !(value is TypedListPropertyDecorator))
 				{
 					TypedListPropertyDecorator decorator = new TypedListPropertyDecorator(
 						(IList)value, value.GetType().Name);
@@ -461,9 +461,8 @@ namespace IxlaZo.Grid
 			
 			if(!isAlreadyPersisted)
 			{
-				// The row recorded is CurrentRowIndex after the add, not the index of the item
-				// added.
-				addedRowsToPersist.Add(CurrentRowIndex);
+				// The item is added at the end, so its row is the list's last.
+				addedRowsToPersist.Add(((IList)DataSource).Count - 1);
 			}
 			
 			manuallyAdding = false;

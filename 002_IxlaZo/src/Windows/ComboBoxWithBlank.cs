@@ -231,9 +231,8 @@ namespace IxlaZo.Windows
 			}		
 			set
 			{
-				// The text is tested against BlankValue rather than BlankItemText, so setting the
-				// blank text selects the blank entry only if it equals BlankValue.
-				if(isBlankValue(value))
+				// The blank entry is not in the display map, so its text is tested here.
+				if(isBlankItem(value))
 				{
 					SelectedIndex = 0;
 				}
