@@ -398,7 +398,7 @@ Public Class SvcCoordDao
 
 		Dim ret As Integer = cmd.ExecuteNonQuery()
 
-		Dim cmdGetId As New SqlCommand("Select SCOPE_IDENTITY()", dbManager.GetSqlConnection, dbManager.CurrentSqlTransaction)
+		Dim cmdGetId As New SqlCommand("Select @@IDENTITY", dbManager.GetSqlConnection, dbManager.CurrentSqlTransaction)
 
 		Dim obj As Decimal = CDec(cmdGetId.ExecuteScalar())
 
