@@ -47,6 +47,8 @@ Public Class BillingCodeTests
         Assert.Empty(Messages(Sub() search.btnSearch.PerformClick()))
         Dim found = CType(GetType(BillingProcCodeSearch).GetField("billingProcCodes", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(search), IList(Of BillingProcCode))
         Assert.Equal({a.ProcID, b.ProcID}, found.Select(Function(c) c.ProcID).ToArray())
+        Dim back As New BillingProcCodeSearchCriteria(New BillingProcCodeSearchCriteria With {.ProcDesc = "a_b", .Note = "n"}.ValuesString)
+        Assert.Equal({"a_b", "n"}, {back.ProcDesc, back.Note})
         For Each f In Application.OpenForms.OfType(Of BillingProcCodeList)().ToList()
             f.Close()
         Next
@@ -131,6 +133,9 @@ Public Class BillingCodeTests
         Using list As New BillingDiagCodeList()
             Assert.Equal(icd10.DiagID, CType(list.dgBillingDiagCodes.DataSource, IList(Of BillingDiagCode)).Single(Function(d) d.DiagCode = "N" & tag).DiagCode10ID)
         End Using
+        Dim back9 As New BillingDiagCodeSearchCriteria(New BillingDiagCodeSearchCriteria With {.Note = "a_b", .Inactive = True}.ValuesString)
+        Dim back10 As New BillingDiagCode10SearchCriteria(New BillingDiagCode10SearchCriteria With {.Note = "a_b", .Inactive = True}.ValuesString)
+        Assert.Equal({"a_b", "True", "a_b", "True"}, {back9.Note, back9.Inactive.ToString(), back10.Note, back10.Inactive.ToString()})
     End Sub
 
     <Fact>

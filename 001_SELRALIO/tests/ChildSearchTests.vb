@@ -95,6 +95,8 @@ Public Class ChildSearchTests
         Dim dao As New Dao.Child_SelectionDao(New IxlaZo.Sql.DatabaseManager())
         Dim all As New Child_SelectionSearchCriteria With {.MatchAll = True, .LastName = "Sel" & tag, .FirstName = "Bo"}
         Assert.Equal(id, dao.ListChild_Selections(all).Single().ChildID)
+        Dim back As New Child_SelectionSearchCriteria(New Child_SelectionSearchCriteria With {.Email = "a_b@x.org", .FatherFN = "Al"}.ValuesString)
+        Assert.Equal({"a_b@x.org", "Al"}, {back.Email, back.FatherFN})
         Assert.Contains(id, dao.ListChild_Selections().Select(Function(c) c.ChildID))
     End Sub
 

@@ -186,5 +186,7 @@ Public Class ChildSvcCoordActivityNoteTests
         gSelectingChildID = childA
         Dim anyOf As New ActivityNote2BillHistorySearchCriteria With {.MatchAll = False, .TotalUnits = 3}
         Assert.Empty(New ActivityNote2BillHistoryDao(New DatabaseManager()).ListActivityNote2BillsHistory(anyOf))
+        Dim back As New ActivityNote2BillHistorySearchCriteria(New ActivityNote2BillHistorySearchCriteria With {.SessionID = "a_b", .Comment = "c"}.ValuesString)
+        Assert.Equal({"a_b", "c"}, {back.SessionID, back.Comment})
     End Sub
 End Class

@@ -36,6 +36,9 @@ Public Class DaoTests
         Assert.Empty(dao.ListSvcCoords(all))
         Dim any As New SvcCoordSearchCriteria With {.MatchAll = False, .LastName = "I" & tag, .FirstName = "nobody"}
         Assert.Equal({inactive.SvcCoordID}, dao.ListSvcCoords(any).Select(Function(s) s.SvcCoordID).ToArray())
+        ' Criteria packed into their string and read back keep an underscore and every later field.
+        Dim back As New SvcCoordSearchCriteria(New SvcCoordSearchCriteria With {.Email = "a_b@x.org", .Note2 = "n"}.ValuesString)
+        Assert.Equal({"a_b@x.org", "n"}, {back.Email, back.Note2})
 
         Assert.Equal(1, dao.DeleteSvcCoord(active.SvcCoordID))
         Assert.Null(dao.FindSvcCoord(active.SvcCoordID))

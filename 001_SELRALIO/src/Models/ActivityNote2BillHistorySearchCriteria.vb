@@ -4,17 +4,17 @@ Imports System.Text
 Namespace Models
 
     ''' <summary>
-    ''' Bill-history search filter. ValuesString flattens it into one underscore-delimited string,
+    ''' Bill-history search filter. ValuesString flattens it into one delimited string,
     ''' and the string constructor rebuilds it from that string.
     ''' </summary>
     Public Class ActivityNote2BillHistorySearchCriteria
 
         ''' <summary>
         ''' Separates the 23 positions of the values string. Text values are written without
-        ''' escaping this character, so they must not contain it for the positions to line up when
-        ''' read back.
+        ''' escaping this character, so it is the unit separator (ASCII 31), which typed text does
+        ''' not hold.
         ''' </summary>
-        Private Const VALUE_DELIMITER As String = "_"
+        Private Const VALUE_DELIMITER As String = ChrW(31)
 
         ''' <summary>
         ''' Defaults to True. It fills the first position of the values string and is the only value
@@ -300,9 +300,9 @@ Namespace Models
         End Property
 
         ''' <summary>
-        ''' Writes MatchAll, then 22 slots, each preceded by "_". With only the default MatchAll the
-        ''' result is "True" followed by 22 underscores. Adding BillNum 5 gives "True_5" followed by
-        ''' 21 underscores.
+        ''' Writes MatchAll, then 22 slots, each preceded by the delimiter. With only the default MatchAll
+        ''' the result is "True" followed by 22 delimiters. Adding BillNum 5 puts "5" after the
+        ''' first one.
         ''' </summary>
         Public ReadOnly Property ValuesString() As String
             Get

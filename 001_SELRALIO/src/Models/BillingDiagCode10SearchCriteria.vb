@@ -5,12 +5,13 @@ Imports IxlaZo.Common
 Namespace Models
 
 ''' <summary>
-''' Search filter for BillingDiagCode10 records, saved to and rebuilt from a "_"-separated string of
+''' Search filter for BillingDiagCode10 records, saved to and rebuilt from a delimited string of
 ''' six fields.
 ''' </summary>
 Public Class BillingDiagCode10SearchCriteria
 	
-	Private Const VALUE_DELIMITER As String = "_"
+	' The unit separator (ASCII 31): nothing escapes it, and typed text does not hold it.
+	Private Const VALUE_DELIMITER As String = ChrW(31)
     
     Private _matchAll As Boolean = True
     Private _diagID As Nullable(Of Integer)
@@ -94,7 +95,8 @@ Public Class BillingDiagCode10SearchCriteria
 		
 	''' <summary>
 	''' Append order must stay in step with the constructor's indexes. Example: MatchAll False,
-	''' DiagCode "A1" and the rest unset gives "False__A1___".
+	''' DiagCode "A1" and the rest unset gives "False", an empty segment, "A1" and three more empty
+	''' segments.
 	''' </summary>
 	Public ReadOnly Property ValuesString() As String
 		Get

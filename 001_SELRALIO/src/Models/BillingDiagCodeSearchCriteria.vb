@@ -5,12 +5,13 @@ Imports IxlaZo.Common
 Namespace Models
 
 ''' <summary>
-''' Search filter for diagnosis codes that can be saved as a single "_"-separated string and rebuilt
+''' Search filter for diagnosis codes that can be saved as a single delimited string and rebuilt
 ''' from it.
 ''' </summary>
 Public Class BillingDiagCodeSearchCriteria
 	
-	Private Const VALUE_DELIMITER As String = "_"
+	' The unit separator (ASCII 31): nothing escapes it, and typed text does not hold it.
+	Private Const VALUE_DELIMITER As String = ChrW(31)
     
     Private _matchAll As Boolean = True
     Private _diagID As Nullable(Of Integer)
@@ -104,7 +105,8 @@ Public Class BillingDiagCodeSearchCriteria
 		
 	''' <summary>
 	''' Writes seven fields in the constructor's index order, with unset values as empty segments.
-	''' Example: MatchAll True, DiagID 12 and the rest unset gives "True_12_____".
+	''' Example: MatchAll True, DiagID 12 and the rest unset gives "True" and "12", then five
+	''' empty segments.
 	''' </summary>
 	Public ReadOnly Property ValuesString() As String
 		Get

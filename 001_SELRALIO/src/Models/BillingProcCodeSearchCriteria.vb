@@ -4,17 +4,18 @@ Imports IxlaZo.Common
 
 Namespace Models
 ''' <summary>
-''' Saved procedure-code search, stored as one underscore-delimited string of eleven fields.
+''' Saved procedure-code search, stored as one delimited string of eleven fields.
 ''' </summary>
 Public Class BillingProcCodeSearchCriteria
-	Private Const VALUE_DELIMITER As String = "_"
+	' The unit separator (ASCII 31): nothing escapes it, and typed text does not hold it.
+	Private Const VALUE_DELIMITER As String = ChrW(31)
 
 	Public Sub New()
 	End Sub
 
 	''' <summary>
 	''' Reads fields by position in the order ValuesString writes them. Fewer than eleven fields
-	''' throws IndexOutOfRangeException. Text containing "_" shifts every later field.
+	''' throws IndexOutOfRangeException.
 	''' </summary>
 	Public Sub New(ByVal valuesString As String)
 		Dim values() As String = StringHelper.Split(valuesString, VALUE_DELIMITER.ToCharArray)
@@ -35,7 +36,7 @@ Public Class BillingProcCodeSearchCriteria
 
 	''' <summary>
 	''' Empty values still get their delimiter, so positions hold. A default instance gives "True"
-	''' followed by ten underscores.
+	''' followed by ten delimiters.
 	''' </summary>
 	Public ReadOnly Property ValuesString() As String
 		Get

@@ -12,10 +12,10 @@ Namespace Models
 #Region " Member Variables "
 
         ''' <summary>
-        ''' Separates the 30 values in ValuesString. Values are written without escaping, so a round
-        ''' trip holds only while no value contains this character.
+        ''' Separates the 30 values in ValuesString. Values are written without escaping, so this is
+        ''' the unit separator (ASCII 31), which typed text does not hold.
         ''' </summary>
-        Private Const VALUE_DELIMITER As String = "_"
+        Private Const VALUE_DELIMITER As String = ChrW(31)
         ''' <summary>
         ''' True unless it is set otherwise or read back from a values string.
         ''' </summary>
@@ -387,7 +387,7 @@ Namespace Models
         ''' <summary>
         ''' Builds the string the constructor reads: MatchAll, then the 29 filters, always with 29
         ''' delimiters. Each Nothing value becomes an empty segment. For example, default criteria
-        ''' with only ChildID set to 42 give "True_42" followed by 28 delimiters.
+        ''' with only ChildID set to 42 give "True", the delimiter, "42" and 28 more delimiters.
         ''' </summary>
         Public ReadOnly Property ValuesString() As String
             Get

@@ -9,10 +9,10 @@ Namespace Models
 Public Class SvcCoordSearchCriteria
 
     ''' <summary>
-    ''' No value may contain this character, because nothing escapes it. An email such as "a_b"
-    ''' would split into two parts and move every later field by one.
+    ''' Nothing escapes this character, so it is the unit separator (ASCII 31), which typed text
+    ''' does not hold: an email such as "a_b" stays one field.
     ''' </summary>
-    Private Const VALUE_DELIMITER As String = "_"
+    Private Const VALUE_DELIMITER As String = ChrW(31)
 
 #Region " Declarations "
 
@@ -337,7 +337,7 @@ Public Class SvcCoordSearchCriteria
             stringBuilder.Append(VALUE_DELIMITER)
             ' An empty value writes nothing, but the delimiter after it is still added, so the
             ' positions hold. A new instance with nothing set gives "True" followed by 24
-            ' underscores.
+            ' delimiters.
             If Me._svcCoordID.HasValue Then stringBuilder.Append(Me._svcCoordID.ToString())
             stringBuilder.Append(VALUE_DELIMITER)
             If Me._scid IsNot Nothing Then stringBuilder.Append(Me._scid.ToString())
