@@ -231,8 +231,9 @@ namespace IxlaZo.Windows
 			}		
 			set
 			{
-				// The blank entry is not in the display map, so its text is tested here.
-				if(isBlankItem(value))
+				// The blank entry is not in the display map, so its text is tested here, beside
+				// BlankValue as before.
+				if(isBlankItem(value) || isBlankValue(value))
 				{
 					SelectedIndex = 0;
 				}
